@@ -156,7 +156,7 @@ Partial Public Class Form3
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub Form3_Load(sender As Object, e As EventArgs)
+    Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CreaCartellaOK_Geo()
         CaricaRisorsePregeo()
         TempoScadutoOld()

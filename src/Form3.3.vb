@@ -153,7 +153,7 @@ Partial Public Class Form3
 
     End Sub
 
-    Private Sub Form3_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub Form3_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         'SALVA IN REGEDIT POSIZIONI FORM
         'SALVA IN FILE DAT EDITOR LIBRETTO - EVENTUALI MODIFICHE 

@@ -292,12 +292,12 @@ Partial Public Class Form3
             TextBox1.SelectionStart = 0
         End With
     End Sub
-    Private Sub Form3_Activated(sender As Object, e As EventArgs)
+    Private Sub Form3_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         TextBox1.Top = 0
         TextBox1.Height = ListBox2.Top - TextBox1.Top
         TextBox1.Width = ListBox2.Width
     End Sub
-    Private Sub Form3_Resize(sender As Object, e As EventArgs)
+    Private Sub Form3_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         TextBox1.Top = 0
         TextBox1.Height = ListBox2.Top - TextBox1.Top
         TextBox1.Width = ListBox2.Width

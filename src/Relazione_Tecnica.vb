@@ -1,0 +1,21 @@
+''' <summary>
+''' Modifica la relazione tecnica che ToolStripButton25_Click_1 scrive in temp\Relazione_Tecnica.txt
+''' e rilegge da lì.
+''' </summary>
+Public Class Relazione_Tecnica
+
+    Private Sub Relazione_Tecnica_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then TextBox1.Text = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt")
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", TextBox1.Text, False, System.Text.Encoding.ASCII)
+        DialogResult = DialogResult.OK
+        Close()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        DialogResult = DialogResult.Cancel
+        Close()
+    End Sub
+End Class
