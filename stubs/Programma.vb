@@ -10,11 +10,14 @@ Module Programma
     Private CartellaOK_Geo, DrivePregeoProg, Archivio As String
 
     Function Main(Argomenti As String()) As Integer
-        Dim Nome As String = Path.GetFileName(Reflection.Assembly.GetEntryAssembly().Location).ToUpperInvariant()
+        ' Avviato con un percorso che ha barre rovesciate: il nome e la cartella vengono da quello.
+        Dim Programma As String = Percorso(Reflection.Assembly.GetEntryAssembly().Location)
+        Dim Nome As String = Path.GetFileName(Programma).ToUpperInvariant()
         Console.WriteLine(Nome & " avviato con: " & String.Join(" ", Argomenti))
         If Nome <> "IOPRE.EXE" And Nome <> "OK_ESTRATTI.EXE" Then Return 0
-        CartellaOK_Geo = Impostazione("CartellaOK_Geo")
-        DrivePregeoProg = Impostazione("DrivePregeoProg")
+        Dim Ini As String() = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(Programma), "IOPRE.INI"))
+        CartellaOK_Geo = Impostazione(Ini, "CartellaOK_Geo")
+        DrivePregeoProg = Impostazione(Ini, "DrivePregeoProg")
         Archivio = Percorso(DrivePregeoProg & "\pregeo\ARCHIVIO\")
         Directory.CreateDirectory(Archivio)
         Dim Comando As String = If(Argomenti.Length > 0, Argomenti(0), "")
@@ -56,8 +59,8 @@ Module Programma
         Return Testo.Replace("\"c, Path.DirectorySeparatorChar)
     End Function
 
-    Private Function Impostazione(Nome As String) As String
-        For Each Riga As String In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "IOPRE.INI"))
+    Private Function Impostazione(Ini As String(), Nome As String) As String
+        For Each Riga As String In Ini
             If Riga.StartsWith(Nome & "=") Then Return Riga.Substring(Nome.Length + 1)
         Next
         Return ""

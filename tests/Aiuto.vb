@@ -1,0 +1,99 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a test on its own STA thread, so that it gets its own default instances of the forms
+''' (My.Forms keeps them per thread), and answers the modal dialogs it opens as a user would.
+''' </summary>
+Friend Class Utente
+    Implements IDisposable
+
+    ''' <summary>The texts of the message boxes, in the order they were shown.</summary>
+    Public ReadOnly Messaggi As New List(Of String)
+    ''' <summary>Answers to the message boxes, in order; OK once they run out.</summary>
+    Public ReadOnly Risposte As New Queue(Of DialogResult)
+    ''' <summary>What the user does in each other modal dialog (forms, file dialogs), in order.</summary>
+    Public ReadOnly Azioni As New Queue(Of Action(Of Form))
+    Private ReadOnly Gestiti As New HashSet(Of Form)
+    Private WithEvents Orologio As New Windows.Forms.Timer With {.Interval = 100}
+
+    Shared Sub Esegui(Prova As Action(Of Utente))
+        Dim Errore As Exception = Nothing
+        Dim Filo As New Thread(Sub()
+                                   Try
+                                       Using U As New Utente
+                                           Prova(U)
+                                       End Using
+                                   Catch Ex As Exception
+                                       Errore = Ex
+                                   End Try
+                               End Sub)
+        Filo.SetApartmentState(ApartmentState.STA)
+        Filo.Start()
+        Filo.Join()
+        If Errore IsNot Nothing Then Throw New Exception(Errore.ToString())
+    End Sub
+
+    Sub New()
+        Orologio.Start()
+    End Sub
+
+    Private Sub Orologio_Tick(sender As Object, e As EventArgs) Handles Orologio.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not F.Visible OrElse Not F.Modal OrElse Not Gestiti.Add(F) Then Continue For
+            If F.GetType().Name = "MessageBoxForm" Then
+                Messaggi.Add(CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
+                F.DialogResult = If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.OK)
+            ElseIf Azioni.Count > 0 Then
+                ' Run after this tick: a message box that the action opens needs the timer again.
+                Dim Azione = Azioni.Dequeue()
+                F.BeginInvoke(Sub() Azione(F))
+            Else
+                Messaggi.Add("Inatteso: " & F.Text)
+                F.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Types a path into a file dialog and confirms it.</summary>
+    Shared Function ScegliFile(Percorso As String) As Action(Of Form)
+        Return Sub(F)
+                   Dim Etichetta = Controlli(F).First(Function(C) C.Text = "File name:")
+                   Controlli(F).Where(Function(C) C.GetType() Is GetType(ComboBox)).OrderBy(Function(C) Math.Abs(C.Top - Etichetta.Top)).First().Text = Percorso
+                   Controlli(F).OfType(Of Button)().First(Function(B) B.Text.Contains("Open") Or B.Text.Contains("Save")).PerformClick()
+               End Sub
+    End Function
+
+    Shared Function Controlli(Padre As Control) As IEnumerable(Of Control)
+        Return Padre.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(Controlli(C)))
+    End Function
+
+    ''' <summary>Opens Form3 as the program does, on a booklet in provviso.txt.</summary>
+    Shared Function ApriForm3(Optional Libretto As String = Nothing) As Form3
+        Dim Cartella As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/OK_Geo"
+        If Libretto IsNot Nothing Then File.WriteAllText(Cartella & "/provviso.txt", Libretto)
+        Dim Finestra As Form3 = IxmeTra.My.MyProject.Forms.Form3
+        Finestra.Show()
+        Application.DoEvents()
+        Return Finestra
+    End Function
+
+    ''' <summary>A folder named in upper case: the program upper-cases the paths a user picks.</summary>
+    Shared Function Dati(Nome As String, Optional Testo As String = Nothing) As String
+        Directory.CreateDirectory("/TMP/IXMETRA")
+        If Testo IsNot Nothing Then File.WriteAllText("/TMP/IXMETRA/" & Nome, Testo)
+        Return "/TMP/IXMETRA/" & Nome
+    End Function
+
+    Shared Function Temp(Nome As String) As String
+        Return Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/OK_Geo/TEMP/" & Nome
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Orologio.Stop()
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            F.Dispose()
+        Next
+    End Sub
+End Class
