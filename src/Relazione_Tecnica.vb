@@ -9,7 +9,8 @@ Public Class Relazione_Tecnica
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", TextBox1.Text, False, System.Text.Encoding.ASCII)
+        ' Le righe del libretto finiscono con CRLF; sotto Mono la casella va a capo con il solo LF.
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Replace(Replace(TextBox1.Text, vbCrLf, vbLf), vbLf, vbCrLf), False, System.Text.Encoding.ASCII)
         DialogResult = DialogResult.OK
         Close()
     End Sub

@@ -13,7 +13,7 @@ Module Programma
         ' Avviato con un percorso che ha barre rovesciate: il nome e la cartella vengono da quello.
         Dim Programma As String = Percorso(Reflection.Assembly.GetEntryAssembly().Location)
         Dim Nome As String = Path.GetFileName(Programma).ToUpperInvariant()
-        Console.WriteLine(Nome & " avviato con: " & String.Join(" ", Argomenti))
+        Console.WriteLine(Path.GetFileName(Programma) & " avviato con: " & String.Join(" ", Argomenti))
         If Nome <> "IOPRE.EXE" And Nome <> "OK_ESTRATTI.EXE" Then Return 0
         Dim Ini As String() = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(Programma), "IOPRE.INI"))
         CartellaOK_Geo = Impostazione(Ini, "CartellaOK_Geo")
