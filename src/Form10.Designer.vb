@@ -99,7 +99,7 @@ Partial Class Form10
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1000, 24)
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ApriDXFOriginaleToolStripMenuItem, Me.ApriLibrettoDaDisegnoZIPToolStripMenuItem, Me.RiapriLibrettoDaDisegnoToolStripMenuItem, Me.SalvaLibrettoDaDisegnoZIPToolStripMenuItem, Me.LibrettoDaDisegnoDXF2DATToolStripMenuItem, Me.MostraCalcoliToolStripMenuItem, Me.ToolStripMenuItem1})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1})
         '
         'ApriDXFOriginaleToolStripMenuItem
         '
@@ -134,7 +134,8 @@ Partial Class Form10
         'ToolStripMenuItem1
         '
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Text = "Chiudi"
+        Me.ToolStripMenuItem1.Text = "File"
+        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ApriDXFOriginaleToolStripMenuItem, Me.ApriLibrettoDaDisegnoZIPToolStripMenuItem, Me.RiapriLibrettoDaDisegnoToolStripMenuItem, Me.SalvaLibrettoDaDisegnoZIPToolStripMenuItem, Me.LibrettoDaDisegnoDXF2DATToolStripMenuItem, Me.MostraCalcoliToolStripMenuItem})
         '
         'ToolStrip1
         '
@@ -546,8 +547,8 @@ Partial Class Form10
         'Form10
         '
         Me.ClientSize = New System.Drawing.Size(1000, 600)
-        Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Punti)
         Me.Controls.Add(Me.Label2)

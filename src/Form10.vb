@@ -300,8 +300,4 @@ Partial Public Class Form10
         RicaricaDXF()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
-        Close()
-    End Sub
-
 End Class

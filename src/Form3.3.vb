@@ -489,7 +489,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub ToolStripButton16_Click(sender As Object, e As EventArgs) Handles ToolStripButton16.Click
-        SalvaConNome()
+        SalvaConNomeToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub ToolStripButton17_Click(sender As Object, e As EventArgs) Handles ToolStripButton17.Click

@@ -33,8 +33,9 @@ Public Class ProveRegistrazione
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           File.Delete(Utente.Temp("IMPORTA_LIBRETTO.TXT"))
                           F.SalvaConNomeToolStripMenuItem.PerformClick()
+                          F.ToolStripButton16.PerformClick()
                           F.ToolStripButton10.PerformClick()
-                          Assert.Equal({"Comando Attivo solo per Utenti Registrati!", "Comando Attivo solo per Utenti Registrati!"}, U.Messaggi)
+                          Assert.Equal(Enumerable.Repeat("Comando Attivo solo per Utenti Registrati!", 3), U.Messaggi)
                           Assert.False(File.Exists(Utente.Temp("IMPORTA_LIBRETTO.TXT")))
                       End Sub)
     End Sub
