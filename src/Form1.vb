@@ -85,11 +85,5 @@ Public Class Form1
         NumeraPunti(Righe, Inizio + 1, FineStazione(Righe, Inizio), Val(TextBox2.Text), Mappa)
         RinominaPunti(Righe, Mappa)
         DialogResult = DialogResult.OK
-        Close()
-    End Sub
-
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        DialogResult = DialogResult.Cancel
-        Close()
     End Sub
 End Class

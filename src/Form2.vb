@@ -49,11 +49,5 @@ Public Class Form2
         Form3.TextBox1.Text = Join(Righe.ToArray(), vbCrLf)
         If Mancanti <> "" Then MsgBox("PF non presenti nella TAF:" & vbCrLf & Mancanti)
         DialogResult = DialogResult.OK
-        Close()
-    End Sub
-
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        DialogResult = DialogResult.Cancel
-        Close()
     End Sub
 End Class

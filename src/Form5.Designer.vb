@@ -67,6 +67,7 @@ Partial Class Form5
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(90, 26)
         Me.Button2.Text = "Annulla"
+        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
         '
         'Form5
         '

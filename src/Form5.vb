@@ -28,11 +28,5 @@ Public Class Form5
         Form1.NumeraPunti(Righe, Inizio, Fine, Val(TextBox1.Text), Mappa)
         Form1.RinominaPunti(Righe, Mappa)
         DialogResult = DialogResult.OK
-        Close()
-    End Sub
-
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        DialogResult = DialogResult.Cancel
-        Close()
     End Sub
 End Class

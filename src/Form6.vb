@@ -54,11 +54,5 @@ Public Class Form6
             Form3.TextBox1.Text = .Libretto
         End With
         DialogResult = DialogResult.OK
-        Close()
-    End Sub
-
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        DialogResult = DialogResult.Cancel
-        Close()
     End Sub
 End Class

@@ -12,11 +12,5 @@ Public Class Relazione_Tecnica
         ' Le righe del libretto finiscono con CRLF; sotto Mono la casella va a capo con il solo LF.
         My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Replace(Replace(TextBox1.Text, vbCrLf, vbLf), vbLf, vbCrLf), False, System.Text.Encoding.ASCII)
         DialogResult = DialogResult.OK
-        Close()
-    End Sub
-
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        DialogResult = DialogResult.Cancel
-        Close()
     End Sub
 End Class
