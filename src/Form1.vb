@@ -38,8 +38,8 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Dà ai punti i nomi nuovi della Mappa nelle righe 1, 2, 5 e 8 (campo 1) e 3 e 7 (i punti
-    ''' dopo il numero), e mette il libretto in Form3.
+    ''' Dà ai punti i nomi nuovi della Mappa nelle righe 1, 2, 5 e 8 (campo 1), 4 (i punti dopo il
+    ''' tipo) e 3 e 7 (i punti dopo il numero), e mette il libretto in Form3.
     ''' </summary>
     Friend Shared Sub RinominaPunti(Righe() As String, Mappa As Dictionary(Of String, String))
         For I As Integer = 0 To UBound(Righe)
@@ -47,6 +47,7 @@ Public Class Form1
             Dim Primo As Integer = 1, Ultimo As Integer = 1
             Select Case Campi(0)
                 Case "1", "2", "5", "8"
+                Case "4" : Ultimo = UBound(Campi) - 1
                 Case "3", "7" : Primo = 2 : Ultimo = UBound(Campi) - 1
                 Case Else : Continue For
             End Select
@@ -59,12 +60,13 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Aggiunge alla Mappa i punti delle righe 2 da Inizio a Fine, numerati da Numero in poi.
+    ''' Aggiunge alla Mappa i punti delle righe 2 da Inizio a Fine, numerati da Numero in poi; un
+    ''' punto fiduciale (PF) tiene il suo nome.
     ''' </summary>
     Friend Shared Sub NumeraPunti(Righe() As String, Inizio As Integer, Fine As Integer, Numero As Long, Mappa As Dictionary(Of String, String))
         For I As Integer = Inizio To Fine
             Dim Punto As String = Split(Righe(I) & "|", "|")(1)
-            If Not Mappa.ContainsKey(Punto) Then
+            If Not Mappa.ContainsKey(Punto) And Strings.Left(Punto, 2) <> "PF" Then
                 Mappa(Punto) = CStr(Numero)
                 Numero = Numero + 1
             End If

@@ -15,6 +15,10 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If Trim(TextBox1.Text) = "" Then
+            MsgBox("Occio!" & vbCrLf & "Non è stata scelta nessuna TAF!")
+            Exit Sub
+        End If
         Dim Tabella As New Dictionary(Of String, String())
         For Each Riga As String In File.ReadAllLines(TextBox1.Text)
             Dim C = Split(Riga & "||||||||||", "|")

@@ -20,7 +20,9 @@ Public Class Form5
         Next
         Osservazioni.Sort(Function(A, B)
                               Dim PuntoA As String = Split(A, "|")(1), PuntoB As String = Split(B, "|")(1)
+                              ' Prima i nomi numerici per valore, poi gli altri in ordine di testo.
                               If IsNumeric(PuntoA) And IsNumeric(PuntoB) Then Return Val(PuntoA).CompareTo(Val(PuntoB))
+                              If IsNumeric(PuntoA) <> IsNumeric(PuntoB) Then Return If(IsNumeric(PuntoA), -1, 1)
                               Return String.CompareOrdinal(PuntoA, PuntoB)
                           End Function)
         Osservazioni.CopyTo(Righe, Inizio)
