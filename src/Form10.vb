@@ -73,6 +73,7 @@ Partial Public Class Form10
             If Dir(CartellaOK_Geo & "\temp\DXF.DXF") <> "" Then Kill(CartellaOK_Geo & "\temp\DXF.DXF")
             If Dir(CartellaOK_Geo & "\temp\LDD.DXF") <> "" Then Kill(CartellaOK_Geo & "\temp\LDD.DXF")
             My.Computer.FileSystem.CopyFile(Comando, CartellaOK_Geo & "\temp\DXF.DXF")
+            ScriviCFG()
             RicaricaDXF()
         End If
         ' This also runs when the dialog is cancelled, so the title is rebuilt from the previous
@@ -89,6 +90,10 @@ Partial Public Class Form10
     ''' (LINE e LWPOLYLINE, come catene di nomi di punti).
     ''' </summary>
     Public Sub RicaricaDXF()
+        If Dir(CartellaOK_Geo & "\temp\DXF.DXF") = "" Then
+            MsgBox("Nessun disegno aperto!")
+            Exit Sub
+        End If
         Dim Righe = File.ReadAllLines(CartellaOK_Geo & "\temp\DXF.DXF")
         Dim Coordinate As New List(Of Double()), Testi As New List(Of KeyValuePair(Of Double(), String)), Catene As New List(Of List(Of Double()))
         Dim Gruppi As New List(Of KeyValuePair(Of Integer, String))
@@ -241,16 +246,23 @@ Partial Public Class Form10
     End Sub
 
     ''' <summary>
-    ''' Scrive TEMP\ldd.txt come lo legge CaricaCFG e lo salva con temp\DXF.DXF nel lavoro .ZIP.
+    ''' Scrive TEMP\ldd.txt, il lavoro corrente come lo legge CaricaCFG: il disegno e le scelte.
     ''' </summary>
-    Public Sub SalvaLavoro()
-        If NomeLavoroGeolibretti = "" Then
-            MsgBox("Nessun disegno aperto!")
-            Exit Sub
-        End If
+    Public Sub ScriviCFG()
         Dim Scelte As Boolean() = {CheckBox1.Checked, CheckBox2.Checked, CheckBox3.Checked, CheckBox4.Checked, CheckBox5.Checked, CheckBox6.Checked, CheckBox7.Checked, CheckBox8.Checked,
             CheckBox9.Checked, CheckBox10.Checked, CheckBox11.Checked, RadioButton1.Checked, RadioButton2.Checked, CheckBox12.Checked, RadioButton3.Checked, CheckBox13.Checked}
         My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\TEMP\ldd.txt", Comando & "|" & String.Join("|", Scelte), False, System.Text.Encoding.ASCII)
+    End Sub
+
+    ''' <summary>
+    ''' Scrive TEMP\ldd.txt e lo salva con temp\DXF.DXF nel lavoro .ZIP.
+    ''' </summary>
+    Public Sub SalvaLavoro()
+        If Dir(CartellaOK_Geo & "\temp\DXF.DXF") = "" Then
+            MsgBox("Nessun disegno aperto!")
+            Exit Sub
+        End If
+        ScriviCFG()
         If File.Exists(NomeLavoroGeolibretti) Then File.Delete(NomeLavoroGeolibretti)
         Using Zip As ZipArchive = ZipFile.Open(NomeLavoroGeolibretti, ZipArchiveMode.Create)
             Zip.CreateEntryFromFile(CartellaOK_Geo & "\TEMP\ldd.txt", "ldd.txt")
@@ -293,6 +305,21 @@ Partial Public Class Form10
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         RicaricaDXF()
+    End Sub
+
+    Private Sub Label12_Click(sender As Object, e As EventArgs) Handles Label12.Click
+    End Sub
+
+    Private Sub Label5_Click(sender As Object, e As EventArgs) Handles Label5.Click
+    End Sub
+
+    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
+    End Sub
+
+    Private Sub MenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
     End Sub
 
     Private Sub RiapriLibrettoDaDisegnoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RiapriLibrettoDaDisegnoToolStripMenuItem.Click

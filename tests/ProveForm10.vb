@@ -12,10 +12,10 @@ Public Class ProveForm10
         "0", "LWPOLYLINE", "8", "0", "90", "3", "70", "1", "10", "1000.0", "20", "2000.0", "10", "1030.0", "20", "2040.0", "10", "1000.0", "20", "2050.0",
         "0", "ENDSEC", "0", "EOF", ""})
 
-    Private Shared Function ApriDisegno(U As Utente) As Form10
+    Private Shared Function ApriDisegno(U As Utente, Optional Nome As String = "RILIEVO.DXF", Optional Testo As String = Nothing) As Form10
         Dim F10 = IxmeTra.My.MyProject.Forms.Form10
         F10.Show()
-        U.Azioni.Enqueue(Utente.ScegliFile(Utente.Dati("RILIEVO.DXF", Disegno)))
+        U.Azioni.Enqueue(Utente.ScegliFile(Utente.Dati(Nome, If(Testo, Disegno))))
         F10.ToolStripButton1.PerformClick()
         Return F10
     End Function
@@ -35,6 +35,13 @@ Public Class ProveForm10
                           F10.Show()
                           Assert.Equal({False, True, True, True}, {F10.CheckBox1.Checked, F10.CheckBox2.Checked, F10.RadioButton2.Checked, F10.CheckBox13.Checked})
                           Assert.Equal("/TMP/IXMETRA/RILIEVO.ZIP", F10.Text)
+                          ' A drawing opened and not saved is the job that reopening brings back, with its name.
+                          ApriDisegno(U, "ALTRO.DXF", Replace(Disegno, vbCrLf & "101" & vbCrLf, vbCrLf & "201" & vbCrLf)).Close()
+                          F10 = IxmeTra.My.MyProject.Forms.Form10
+                          F10.Show()
+                          Assert.Equal("/TMP/IXMETRA/ALTRO.ZIP", F10.Text)
+                          F10.Button1.PerformClick()
+                          Assert.Equal({"100", "201", "P3"}, F10.Nomi.Items.Cast(Of String))
                       End Sub)
     End Sub
 
@@ -48,6 +55,23 @@ Public Class ProveForm10
                           Assert.Equal({"100", "101", "P3"}, F10.Nomi.Items.Cast(Of String))
                           Assert.Equal({"100|101", "100|101|P3|100"}, F10.LINEE.Items.Cast(Of String))
                           Assert.Equal("/TMP/IXMETRA/RILIEVO.ZIP", F10.Text)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Sub J35_NoDrawingOpen_SalvaRicaricaAndRiapriSaySo()
+        Utente.Esegui(Sub(U)
+                          Utente.ApriForm3(Corpo)
+                          File.Delete(Utente.Temp("DXF.DXF"))
+                          File.Delete(Utente.Temp("ldd.txt"))
+                          Dim F10 = IxmeTra.My.MyProject.Forms.Form10
+                          F10.Show()
+                          U.Azioni.Enqueue(Sub(D) D.DialogResult = DialogResult.Cancel)
+                          F10.ToolStripButton1.PerformClick()
+                          F10.ToolStripButton3.PerformClick()
+                          F10.Button1.PerformClick()
+                          F10.RiapriLibrettoDaDisegnoToolStripMenuItem.PerformClick()
+                          Assert.Equal(Enumerable.Repeat("Nessun disegno aperto!", 3), U.Messaggi)
                       End Sub)
     End Sub
 
