@@ -231,7 +231,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub Riga09ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Riga09ToolStripMenuItem.Click
-        Form6.ShowDialog()
+        ToolStripButton13_Click(sender, e)
     End Sub
 
 
@@ -448,8 +448,7 @@ Partial Public Class Form3
 
         Form6.ShowDialog()
 
-        ' This re-splits whatever the text box holds afterwards. If it has no tag lines, all tag
-        ' fields are reset to empty.
+        ' Form6 leaves the booklet with its tag lines however it closes; they are split out again.
         EstraiDatiDaLibretto()
 
     End Sub
@@ -489,7 +488,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub ToolStripButton16_Click(sender As Object, e As EventArgs) Handles ToolStripButton16.Click
-        SalvaConNomeToolStripMenuItem_Click(sender, e)
+        SalvaConNome()
     End Sub
 
     Private Sub ToolStripButton17_Click(sender As Object, e As EventArgs) Handles ToolStripButton17.Click

@@ -8,6 +8,7 @@ Partial Public Class Form3
             TextBox1.Text = s
             Report = "Libretto Vuoto ! Aggiunto Righe 0/9 generiche!" & vbCrLf & TextBox1.Text & vbCrLf
             Form6.ShowDialog()
+            EstraiDatiDaLibretto()
         End If
         Dim VF As String = TextBox1.Text
         Dim Libretto() As String = Split(VF, vbNewLine)
@@ -62,7 +63,7 @@ Partial Public Class Form3
         If RigaDati(5) <> "PREGEO 10.00-G,APAG 2.12" Then
             Report = Report & "Versione Pregeo obsoleta. " & RigaDati(5) & " Aggiornata!" & vbCrLf
             RigaDati(5) = "PREGEO 10.00-G,APAG 2.12"
-            Libretto(1) = String.Join("|", RigaDati)
+            Libretto(1) = String.Join("|", RigaDati, 0, UBound(RigaDati) - 6)
         End If
         If Trim(RigaDati(7)) = "" Then Report = Report & "Strumentazione assente in riga 9. " & vbCrLf
         Comando = " TM MC FR FM CM SC TR PA RT "

@@ -98,6 +98,7 @@ Partial Public Class Form3
             "9|10|10|20|9999|PREGEO 10.00-G,APAG 2.12|TM|STAZIONE TOTALE E GPS TRIMBLE|" & vbCrLf
             TextBox1.Text = .Libretto
             Form6.ShowDialog()
+            EstraiDatiDaLibretto()
             TextBox1.SelectionStart = Len(TextBox1.Text)
         End With
     End Sub
@@ -301,6 +302,13 @@ Partial Public Class Form3
         TextBox1.Top = 0
         TextBox1.Height = ListBox2.Top - TextBox1.Top
         TextBox1.Width = ListBox2.Width
+    End Sub
+    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
+        ' Il libretto va a capo con CRLF, come Invio su Windows; sotto Mono Invio scrive il solo LF.
+        If e.KeyChar = vbCr Then
+            TextBox1.SelectedText = vbCrLf
+            e.Handled = True
+        End If
     End Sub
     Private Sub ToolStripDropDownButton1_Click(sender As Object, e As EventArgs) Handles ToolStripDropDownButton1.Click
     End Sub

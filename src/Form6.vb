@@ -14,6 +14,12 @@ Public Class Form6
 
     Private Sub Form6_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
+        ' Windows lo riporta a None a ogni ShowDialog, Mono no.
+        DialogResult = DialogResult.None
+        CaricaValori()
+    End Sub
+
+    Private Sub CaricaValori()
         DataGridView1.Rows.Clear()
         Dim Zero = RigaDelLibretto("0"), Nove = RigaDelLibretto("9")
         For I As Integer = 0 To 7
@@ -32,6 +38,21 @@ Public Class Form6
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ScriviLibretto()
+        DialogResult = DialogResult.OK
+    End Sub
+
+    ''' <summary>
+    ''' Annulla o la X: il libretto torna in Form3 con le sue righe 6|< e i valori di prima, come chi
+    ''' apre il dialogo se lo aspetta.
+    ''' </summary>
+    Private Sub Form6_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If DialogResult = DialogResult.OK Then Exit Sub
+        CaricaValori()
+        ScriviLibretto()
+    End Sub
+
+    Private Sub ScriviLibretto()
         DataGridView1.EndEdit()
         Dim Valori As New List(Of String)
         For Each Riga As DataGridViewRow In DataGridView1.Rows
@@ -53,6 +74,5 @@ Public Class Form6
             Form3.RicomponiLibretto()
             Form3.TextBox1.Text = .Libretto
         End With
-        DialogResult = DialogResult.OK
     End Sub
 End Class

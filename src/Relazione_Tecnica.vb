@@ -9,8 +9,10 @@ Public Class Relazione_Tecnica
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Le righe del libretto finiscono con CRLF; sotto Mono la casella va a capo con il solo LF.
-        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Replace(Replace(TextBox1.Text, vbCrLf, vbLf), vbLf, vbCrLf), False, System.Text.Encoding.ASCII)
+        ' Le righe del libretto finiscono con CRLF, anche l'ultima; sotto Mono la casella va a capo con il solo LF.
+        Dim Testo As String = Replace(Replace(TextBox1.Text, vbCrLf, vbLf), vbLf, vbCrLf)
+        If Testo <> "" And Strings.Right(Testo, 2) <> vbCrLf Then Testo = Testo & vbCrLf
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Testo, False, System.Text.Encoding.ASCII)
         DialogResult = DialogResult.OK
     End Sub
 End Class
