@@ -42,6 +42,8 @@ Friend Class Utente
     Private Sub Orologio_Tick(sender As Object, e As EventArgs) Handles Orologio.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not F.Visible OrElse Not F.Modal OrElse Not Gestiti.Add(F) Then Continue For
+            ' Shown again (the default instances are hidden, not disposed), it is answered again.
+            AddHandler F.VisibleChanged, Sub() If Not F.Visible Then Gestiti.Remove(F)
             If F.GetType().Name = "MessageBoxForm" Then
                 Messaggi.Add(CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
                 F.DialogResult = If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.OK)
@@ -65,6 +67,16 @@ Friend Class Utente
                End Sub
     End Function
 
+    '''<summary>Types into a control through its own key handling: a character each, Enter (vbCr) as key down, character and key up.</summary>
+    Shared Sub Digita(Casella As Control, Testo As String)
+        Dim Finestra = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each Carattere As Char In Testo
+            For Each Messaggio As Integer In If(Carattere = vbCr, {&H100, &H102, &H101}, {&H102})
+                Finestra.Invoke(Casella, {Message.Create(Casella.Handle, Messaggio, New IntPtr(AscW(Carattere)), IntPtr.Zero)})
+            Next
+        Next
+    End Sub
+
     Shared Function Controlli(Padre As Control) As IEnumerable(Of Control)
         Return Padre.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(Controlli(C)))
     End Function
@@ -84,6 +96,32 @@ Friend Class Utente
         Directory.CreateDirectory("/TMP/IXMETRA")
         If Testo IsNot Nothing Then File.WriteAllText("/TMP/IXMETRA/" & Nome, Testo)
         Return "/TMP/IXMETRA/" & Nome
+    End Function
+
+    ''' <summary>
+    ''' Runs Prova with an editor of the test's own as Notepad: first on the PATH, and at /NOTEPAD.EXE, where
+    ''' Modifica Diretta looks under Mono. The path it gets has lost its backslashes, so it applies the sed
+    ''' Espressione to the files that the program hands to Notepad in TEMP.
+    ''' </summary>
+    Shared Sub ConEditore(Espressione As String, Prova As Action)
+        Dim Editore = Dati("NOTEPAD.EXE", "#!/bin/sh" & vbLf & "cd '" & Temp("") & "' && sed -i '" & Espressione & "' Temp_*.TXT" & vbLf)
+        If File.Exists("/NOTEPAD.EXE") Then File.Move("/NOTEPAD.EXE", "/NOTEPAD.EXE.PRIMA")
+        File.Copy(Editore, "/NOTEPAD.EXE")
+        Process.Start("chmod", "+x " & Editore & " /NOTEPAD.EXE").WaitForExit()
+        Dim Percorso = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Path.GetDirectoryName(Editore) & ":" & Percorso)
+        Try
+            Prova()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Percorso)
+            File.Delete("/NOTEPAD.EXE")
+            If File.Exists("/NOTEPAD.EXE.PRIMA") Then File.Move("/NOTEPAD.EXE.PRIMA", "/NOTEPAD.EXE")
+        End Try
+    End Sub
+
+    '''<summary>What the program wrote in provviso.TXT.</summary>
+    Shared Function Provviso() As String
+        Return File.ReadAllText(Path.GetDirectoryName(Temp("")) & "/../provviso.TXT")
     End Function
 
     Shared Function Temp(Nome As String) As String

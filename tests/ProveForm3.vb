@@ -14,13 +14,67 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J2_ChiusuraWritesTheBookletWithItsTagsBack()
+    Sub J2_ChiusuraWritesTheBookletWithItsTagsAndATypedRowBack()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
+                          ' Typed at the end of the box: Enter goes through the box's own key handling.
+                          F.TextBox1.SelectionStart = Len(F.TextBox1.Text)
+                          Utente.Digita(F.TextBox1, "2|104|1.0|2.0|3.0|" & vbCr)
                           F.Close()
-                          Dim Salvato = File.ReadAllText(Path.GetDirectoryName(Utente.Temp("")) & "/../provviso.TXT")
-                          Assert.StartsWith(Corpo & "6|<EMP>ESTRATTO1.EMP|" & vbCrLf & "6|<FIS>RSSMRA70A01G224X|", Salvato)
+                          Dim Salvato = Utente.Provviso()
+                          Assert.StartsWith(Corpo & "2|104|1.0|2.0|3.0|" & vbCrLf & "6|<EMP>ESTRATTO1.EMP|" & vbCrLf & "6|<FIS>RSSMRA70A01G224X|", Salvato)
                           Assert.Contains("6|<TIT>VERDI ANNA|", Salvato)
+                          Assert.Equal(Corpo & "2|104|1.0|2.0|3.0|" & vbCrLf, Utente.ApriForm3().TextBox1.Text)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Sub J8_J20_BookletAndOwnersEditedInNotepadComeBack()
+        Utente.Esegui(Sub(U)
+                          Utente.ConEditore("s/SPIGOLO/VERTICE/;s/VERDI/GIALLI/", Sub()
+                                                                                       Dim F = Utente.ApriForm3(Corpo & Etichette)
+                                                                                       F.ToolStripButton15.PerformClick()
+                                                                                       Assert.Equal(Replace(Corpo, "SPIGOLO", "VERTICE"), F.TextBox1.Text)
+                                                                                       F.ModificaDirettaToolStripMenuItem.PerformClick()
+                                                                                       Assert.Equal({"BIANCHI LUIGI", "GIALLI ANNA"}, F.ListBox2.Items.Cast(Of String).ToArray())
+                                                                                       F.Close()
+                                                                                   End Sub)
+                          Dim Salvato = Utente.Provviso()
+                          Assert.StartsWith(Replace(Corpo, "SPIGOLO", "VERTICE"), Salvato)
+                          Assert.EndsWith("6|<TIT>BIANCHI LUIGI|" & vbCrLf & "6|<TIT>GIALLI ANNA|" & vbCrLf, Salvato)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Sub J16_MostraSchemaWritesTheStationsAndTheirFirstPoints()
+        Utente.Esegui(Sub(U)
+                          Dim F = Utente.ApriForm3(Corpo)
+                          F.ToolStripButton28.PerformClick()
+                          Dim Schema = File.ReadAllText(Utente.Temp("SchemaLibretto.txt"))
+                          Assert.StartsWith(vbCrLf & "1|100|1.500|" & vbCrLf & "2|PF01/0220/D040|", Schema)
+                          Assert.EndsWith(vbCrLf & vbCrLf & "1|200|1.450|" & vbCrLf & "2|102|150.0000|100.0000|30.000|1.500|SPIGOLO|" & vbCrLf, Schema)
+                          Assert.DoesNotContain("2|101|", Schema)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Sub J25_J26_J27_J32_TheSuitesProgramsStartOrAreMissing()
+        Utente.Esegui(Sub(U)
+                          Dim F = Utente.ApriForm3(Corpo)
+                          Dim Modulo = Application.StartupPath & "/OK_Monografie.EXE"
+                          File.Move(Modulo, Modulo & ".VIA")
+                          Try
+                              F.MonografieToolStripMenuItem.PerformClick()
+                          Finally
+                              File.Move(Modulo & ".VIA", Modulo)
+                          End Try
+                          F.LancioPregeoToolStripMenuItem.PerformClick()
+                          Assert.Equal({"Modulo non installato: OK_Monografie.EXE", "Pregeo non trovato in " & Pregeo.DrivePregeoProg & "\pregeo\"}, U.Messaggi)
+                          F.BilateraToolStripMenuItem.PerformClick()
+                          Assert.True(F.IsDisposed)
+                          F = Utente.ApriForm3()
+                          F.ToolStripButton3.PerformClick()
+                          Assert.True(F.IsDisposed)
                       End Sub)
     End Sub
 End Class
@@ -28,15 +82,22 @@ End Class
 Public Class ProveRegistrazione
 
     <Fact>
-    Sub J9_J10_RefusedWhileNotRegistered()
+    Sub J9_J10_MenuAndPregeoRefusedWhileNotRegistered_ToolbarSaves()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           File.Delete(Utente.Temp("IMPORTA_LIBRETTO.TXT"))
+                          Dim Nome = Utente.Dati("SALVATO.DAT")
+                          File.Delete(Nome)
                           F.SalvaConNomeToolStripMenuItem.PerformClick()
-                          F.ToolStripButton16.PerformClick()
                           F.ToolStripButton10.PerformClick()
-                          Assert.Equal(Enumerable.Repeat("Comando Attivo solo per Utenti Registrati!", 3), U.Messaggi)
+                          Assert.Equal(Enumerable.Repeat("Comando Attivo solo per Utenti Registrati!", 2), U.Messaggi)
                           Assert.False(File.Exists(Utente.Temp("IMPORTA_LIBRETTO.TXT")))
+                          U.Azioni.Enqueue(Sub(D) D.DialogResult = DialogResult.Cancel)
+                          F.ToolStripButton16.PerformClick()
+                          Assert.False(File.Exists(Nome))
+                          U.Azioni.Enqueue(Utente.ScegliFile(Nome))
+                          F.ToolStripButton16.PerformClick()
+                          Assert.Equal(Corpo & Etichette, File.ReadAllText(Nome))
                       End Sub)
     End Sub
 End Class

@@ -122,12 +122,13 @@ Public Class ProvePregeo
     <Fact>
     Sub J17_VerificheWritesTheReportAndCorrectsTheBooklet()
         Utente.Esegui(Sub(U)
-                          Dim F = Utente.ApriForm3(Replace(Corpo, "2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", "2|101|250.0000|100.0000|20.000|1.500|CS|"))
+                          Dim F = Utente.ApriForm3(Replace(Replace(Corpo, "2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", "2|101|250.0000|100.0000|20.000|1.500|CS|"), "PREGEO 10.00-G", "PREGEO 9.10-G"))
                           F.ToolStripButton21.PerformClick()
                           Dim Report = File.ReadAllText(Utente.Temp("Report.TXT"))
                           Assert.Contains("Riga 8 Altimetrica senza quota!", Report)
                           Assert.Contains("Sostituito 'CS' su Descrizione = 2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", Report)
                           Assert.Contains("2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", F.TextBox1.Text)
+                          Assert.Contains(vbCrLf & "9|10|10|20|9999|PREGEO 10.00-G,APAG 2.12|TM|STAZIONE TOTALE|" & vbCrLf, F.TextBox1.Text)
                       End Sub)
     End Sub
 
@@ -137,7 +138,7 @@ Public Class ProvePregeo
                           Dim F = Utente.ApriForm3(Corpo)
                           U.Azioni.Enqueue(Sub(D)
                                                Dim R = DirectCast(D, Relazione_Tecnica)
-                                               R.TextBox1.Text = Pregeo.IntestazioneRelazione & vbCrLf & "6|Rilievo con GPS.|" & vbCrLf
+                                               R.TextBox1.Text = Pregeo.IntestazioneRelazione & vbCrLf & "6|Rilievo con GPS.|"
                                                R.Button1.PerformClick()
                                            End Sub)
                           F.ToolStripButton25.PerformClick()
