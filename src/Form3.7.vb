@@ -174,7 +174,8 @@ Partial Public Class Form3
         ' Alt+PrintScreen captures the active window; the clipboard is cleared first so the saver
         ' finds only that capture.
         Clipboard.Clear()
-        SendKeys.Send("%{PRTSC}")
+        ' Sotto Mono SendKeys con Alt fa cadere il programma, e la cattura è di Windows.
+        If Type.GetType("Mono.Runtime") Is Nothing Then SendKeys.Send("%{PRTSC}")
         Process.Start(Application.StartupPath & "\OK_SalvaIstantanea.exe")
     End Sub
 

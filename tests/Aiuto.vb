@@ -77,6 +77,16 @@ Friend Class Utente
         Next
     End Sub
 
+    ''' <summary>Gives a form the X input focus, as the user's click does; with no window manager Mono takes the active form from it.</summary>
+    Shared Sub Attiva(Finestra As Form)
+        Dim Schermo = XOpenDisplay(IntPtr.Zero)
+        XSetInputFocus(Schermo, Finestra.Handle, 2, IntPtr.Zero)
+        XCloseDisplay(Schermo)
+    End Sub
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (Nome As IntPtr) As IntPtr
+    Private Declare Function XSetInputFocus Lib "libX11.so.6" (Schermo As IntPtr, Finestra As IntPtr, Ritorno As Integer, Tempo As IntPtr) As Integer
+    Private Declare Function XCloseDisplay Lib "libX11.so.6" (Schermo As IntPtr) As Integer
+
     Shared Function Controlli(Padre As Control) As IEnumerable(Of Control)
         Return Padre.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(Controlli(C)))
     End Function

@@ -58,9 +58,14 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J25_J26_J27_J32_TheSuitesProgramsStartOrAreMissing()
+    Sub J25_J26_J27_J29_J32_TheSuitesProgramsStartOrAreMissing()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
+                          Utente.Attiva(F) : F.TextBox1.Focus()
+                          F.WwToolStripMenuItem.PerformClick()
+                          Application.DoEvents()
+                          Assert.Equal(Corpo, F.TextBox1.Text)
+                          Assert.False(F.IsDisposed)
                           Dim Modulo = Application.StartupPath & "/OK_Monografie.EXE"
                           File.Move(Modulo, Modulo & ".VIA")
                           Try
