@@ -186,7 +186,7 @@ Partial Public Class Form3
         Me.Height = Altezza
         Me.Width = Larghezza
 
-        Comando = UCase(Command())
+        Comando = UCase(Replace(Command(), Chr(34), ""))
         ' A command-line argument is read as the booklet path and takes precedence over
         ' provviso.txt.
         If Comando <> "" Then
@@ -209,7 +209,7 @@ Partial Public Class Form3
             MsgBox(B)
             Form6.ShowDialog()
         End If
-        Q = Split(NF, vbCrLf)
+        Q = Split(NF & vbCrLf, vbCrLf)
         ' Val reads only the leading number, so "9|2|10|..." gives 9.
         If Val(Q(1)) <> 9 Then MsgBox("Il Libretto non contiene la riga 9 dopo la riga 0 !" & vbCrLf & "Utilizzare il comando ''Edita riga 0/9!")
         EstraiDatiDaLibretto()

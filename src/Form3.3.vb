@@ -17,10 +17,9 @@ Partial Public Class Form3
 
             Dim LibrettoSplit
             LibrettoSplit = Split(L, vbCrLf) ' CORRISPONDE AL LIBRETTO SENZA RIGA ZERO E RIGA NOVE ?????
-            ' Only lines ended by vbCrLf are read: Split leaves the text after the last vbCrLf as
-            ' the final element, and this loop stops before it. A last line with no trailing
-            ' newline is ignored here and dropped by the rebuild below.
-            For K As Long = 0 To UBound(LibrettoSplit) - 1
+            ' The last element is the text after the last vbCrLf: empty when the text ends with
+            ' vbCrLf, else a last line with no trailing newline, which is read like the others.
+            For K As Long = 0 To UBound(LibrettoSplit)
                 If InStr(LibrettoSplit(K), "6|<TIT>") > 0 Then
                     .Titolari = .Titolari & LibrettoSplit(K) & vbCrLf
                 ElseIf InStr(LibrettoSplit(K), "6|<EMP>") > 0 Then
@@ -42,7 +41,7 @@ Partial Public Class Form3
             .Titolari = UCase(Replace(.Titolari, "|", ""))
 
             Dim StringaLibrettoSenzaTags As String = ""
-            For K As Long = 0 To UBound(LibrettoSplit) - 1
+            For K As Long = 0 To UBound(LibrettoSplit)
                 If Trim(LibrettoSplit(K)) <> "" Then
                     ' Any line containing "6|<" is dropped, and so are blank lines. The text box
                     ' then holds only the book body, and the tag values live only in LibrettoSplit

@@ -10,7 +10,22 @@ Public Class ProveForm3
                           Assert.Equal("RSSMRA70A01G224X", Pregeo.LibrettoSplit.TecnicoCodiceFiscale)
                           Assert.Equal({"BIANCHI LUIGI", "VERDI ANNA"}, F.ListBox2.Items.Cast(Of String).ToArray())
                           Assert.Empty(U.Messaggi)
+                          F.Close()
+                          ' A booklet of row 0 alone, with no line break after it.
+                          Dim RigaZero = Split(Corpo, vbCrLf)(0)
+                          Assert.Equal(RigaZero & vbCrLf, Utente.ApriForm3(RigaZero).TextBox1.Text)
+                          Assert.Equal({"Il Libretto non contiene la riga 9 dopo la riga 0 !" & vbCrLf & "Utilizzare il comando ''Edita riga 0/9!"}, U.Messaggi)
                       End Sub)
+    End Sub
+
+    <Fact>
+    Sub J1_AvvioWithABookletWhosePathHasSpacesStaysOpen()
+        Dim Libretto = Utente.Dati("UN LIBRETTO.DAT", Corpo)
+        Using Programma = Process.Start(New ProcessStartInfo("mono", Application.StartupPath & "/IxmeTra.exe """ & Libretto & """") With {.UseShellExecute = False})
+            Dim Finito = Programma.WaitForExit(8000)
+            If Not Finito Then Programma.Kill()
+            Assert.False(Finito)
+        End Using
     End Sub
 
     <Fact>
