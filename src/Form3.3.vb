@@ -186,6 +186,8 @@ Partial Public Class Form3
 
         With Pregeo.LibrettoSplit
             Dim L As String = TextBox1.Text  ' USATO PER RICOMPOSIZIONE LIBRETTO
+            ' A last line typed without Enter gets its vbCrLf, so the tag lines below start a line of their own.
+            If L <> "" And Strings.Right(L, 2) <> vbCrLf Then L = L & vbCrLf
             .SoloLibretto = L ' FROM FORM3 - SENZA RIGA 0 E 9/ 18, 
 
             .EstrattoNome = Replace(.EstrattoNome, "6|<EMP>", "")

@@ -34,12 +34,14 @@ Public Class ProveForm3
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           ' Typed at the end of the box: Enter goes through the box's own key handling.
                           F.TextBox1.SelectionStart = Len(F.TextBox1.Text)
-                          Utente.Digita(F.TextBox1, "2|104|1.0|2.0|3.0|" & vbCr)
+                          ' The last row is left without Enter.
+                          Utente.Digita(F.TextBox1, "2|104|1.0|2.0|3.0|" & vbCr & "2|105|4.0|5.0|6.0|")
                           F.Close()
+                          Dim Righe = "2|104|1.0|2.0|3.0|" & vbCrLf & "2|105|4.0|5.0|6.0|" & vbCrLf
                           Dim Salvato = Utente.Provviso()
-                          Assert.StartsWith(Corpo & "2|104|1.0|2.0|3.0|" & vbCrLf & "6|<EMP>ESTRATTO1.EMP|" & vbCrLf & "6|<FIS>RSSMRA70A01G224X|", Salvato)
+                          Assert.StartsWith(Corpo & Righe & "6|<EMP>ESTRATTO1.EMP|" & vbCrLf & "6|<FIS>RSSMRA70A01G224X|", Salvato)
                           Assert.Contains("6|<TIT>VERDI ANNA|", Salvato)
-                          Assert.Equal(Corpo & "2|104|1.0|2.0|3.0|" & vbCrLf, Utente.ApriForm3().TextBox1.Text)
+                          Assert.Equal(Corpo & Righe, Utente.ApriForm3().TextBox1.Text)
                       End Sub)
     End Sub
 

@@ -106,6 +106,21 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
+    Sub J10_ARowZeroTypedWithoutEnterIsSavedInPregeo()
+        Utente.Esegui(Sub(U)
+                          Dim F = Utente.ApriForm3(Corpo & Etichette)
+                          F.TextBox1.Text = Split(Corpo, vbCrLf)(0)
+                          OK_Geo.Logato = 1
+                          Try
+                              F.ToolStripButton10.PerformClick()
+                          Finally
+                              OK_Geo.Logato = 0
+                          End Try
+                          Assert.Equal({"Libretto 2112345 salvato in Pregeo."}, U.Messaggi)
+                      End Sub)
+    End Sub
+
+    <Fact>
     Sub J15_SeparatorsInsertedThenRemoved()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
