@@ -210,8 +210,7 @@ Partial Public Class Form3
             .Libretto = L & Join(LibrettoSplit, vbCrLf)
 
 
-            ' With ASCII encoding, any non-ASCII character in the book is written as "?".
-            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\provviso.TXT", .Libretto, False, System.Text.Encoding.ASCII)
+            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\provviso.TXT", .Libretto, False, New System.Text.UTF8Encoding(False))
 
         End With
     End Sub
@@ -243,7 +242,7 @@ Partial Public Class Form3
 
         L = TextBox1.Text
 
-        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Temp_Libretto.TXT", L, False, System.Text.Encoding.ASCII)
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Temp_Libretto.TXT", L, False, New System.Text.UTF8Encoding(False))
 
         Dim appName As String  ' DA CODICE ALLEGATO
         Dim docName As String
@@ -350,7 +349,7 @@ Partial Public Class Form3
             ' Temp_Libretto.TXT. So it must run after the associated extract has been read above.
             If Dir(CartellaOK_Geo & "\TEMP\*.txt") <> "" Then Kill(CartellaOK_Geo & "\TEMP\*.txt") ' CANCELLA TUTTO
 
-            ' This file uses the system ANSI code page (Encoding.Default), unlike the ASCII files
+            ' This file uses the system ANSI code page (Encoding.Default), unlike the ASCII and UTF-8 files
             ' written elsewhere. It holds the body without tag lines.
             My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\TEMP\IMPORTA_LIBRETTO.TXT", .SoloLibretto, False, System.Text.Encoding.Default)
             ElencoRighe = Split(Esito, vbCrLf)

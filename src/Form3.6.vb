@@ -283,7 +283,7 @@ Partial Public Class Form3
             EsplodiLibretto()
             ' The report is passed to the dialog through this file and read back from the same
             ' path, so the dialog must save its edits there.
-            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", .Relazione, False, System.Text.Encoding.ASCII)
+            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", .Relazione, False, New System.Text.UTF8Encoding(False))
             Relazione_Tecnica.ShowDialog()
             .Relazione = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt")
             ' The concatenation order fixes where the edited report ends up: after Riga7 and

@@ -12,7 +12,7 @@ Public Class Relazione_Tecnica
         ' Le righe del libretto finiscono con CRLF, anche l'ultima; sotto Mono la casella va a capo con il solo LF.
         Dim Testo As String = Replace(Replace(TextBox1.Text, vbCrLf, vbLf), vbLf, vbCrLf)
         If Testo <> "" And Strings.Right(Testo, 2) <> vbCrLf Then Testo = Testo & vbCrLf
-        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Testo, False, System.Text.Encoding.ASCII)
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Testo, False, New System.Text.UTF8Encoding(False))
         DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -150,14 +150,16 @@ Public Class ProvePregeo
     <Fact>
     Sub J18_RelazioneTecnicaEditedInItsDialogAndPutBack()
         Utente.Esegui(Sub(U)
-                          Dim F = Utente.ApriForm3(Corpo)
+                          Dim F = Utente.ApriForm3(Replace(Corpo, "totale.|", "totale, più punti.|"))
                           U.Azioni.Enqueue(Sub(D)
                                                Dim R = DirectCast(D, Relazione_Tecnica)
-                                               R.TextBox1.Text = Pregeo.IntestazioneRelazione & vbCrLf & "6|Rilievo con GPS.|"
+                                               R.TextBox1.Text = Replace(R.TextBox1.Text, "stazione totale", "GPS")
                                                R.Button1.PerformClick()
                                            End Sub)
                           F.ToolStripButton25.PerformClick()
-                          Assert.Equal(Replace(Corpo, "6|Rilievo eseguito con stazione totale.|", "6|Rilievo con GPS.|"), F.TextBox1.Text)
+                          Assert.Equal(Replace(Corpo, "6|Rilievo eseguito con stazione totale.|", "6|Rilievo eseguito con GPS, più punti.|"), F.TextBox1.Text)
+                          F.Close()
+                          Assert.Contains("6|Rilievo eseguito con GPS, più punti.|", Utente.Provviso())
                       End Sub)
     End Sub
 
