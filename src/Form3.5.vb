@@ -23,7 +23,7 @@ Partial Public Class Form3
         Dim PrimoPunto As String
         Dim UltimoPunto As String
         Dim NumPunti As Long
-        If Val(Libretto(1)) <> 9 Then
+        If UBound(Libretto) < 1 OrElse Val(Libretto(1)) <> 9 Then
             Report = Report & "Aggiunta la riga 9 generica al Libretto!" & vbCrLf
             ' Row 9 is joined onto row 0 with a line break, and the text is split again so that
             ' the indexes shift by one.
@@ -67,7 +67,7 @@ Partial Public Class Form3
         End If
         If Trim(RigaDati(7)) = "" Then Report = Report & "Strumentazione assente in riga 9. " & vbCrLf
         Comando = " TM MC FR FM CM SC TR PA RT "
-        If InStr(Comando, RigaDati(6)) < 1 Then Report = Report & "Tipologia Libretto Errata in riga 9. " & RigaDati(6) & vbCrLf
+        If Trim(RigaDati(6)) = "" Or InStr(Comando, RigaDati(6)) < 1 Then Report = Report & "Tipologia Libretto Errata in riga 9. " & RigaDati(6) & vbCrLf
         ' The match is exact, including the inner spacing.
         If InStr(VF, "6|                     ***** Relazione  Tecnica *****                    |") < 1 Then Report = Report & "Manca Relazione Tecnica. " & vbCrLf
         If InStr(VF, "6|Dati per aggiornare il D.B. Censuario dell'Ufficio Tecnico Erariale|") < 1 Then Report = Report & "Manca Modello Censudario. " & vbCrLf
@@ -179,11 +179,11 @@ Partial Public Class Form3
         For ip = 0 To UBound(Libretto) - 1
             RigaDati = Split(Libretto(ip), "|")
             If Val(Libretto(ip)) = 7 Then
+                Comando = Libretto(ip)
+                PrimoPunto = RigaDati(2)
                 If Mid(Libretto(ip), 1, 4) <> "7|0|" Then
-                    Comando = Libretto(ip)
                     NumPunti = Val(RigaDati(1))
                     If NumPunti > 10 Then NumPunti = 10
-                    PrimoPunto = RigaDati(2)
                     ' For "7|4|A|B|C|A|" the points are fields 2 to 5, so A is compared with A and
                     ' the outline is closed.
                     UltimoPunto = RigaDati(NumPunti + 1)

@@ -137,13 +137,18 @@ Public Class ProvePregeo
     <Fact>
     Sub J17_VerificheWritesTheReportAndCorrectsTheBooklet()
         Utente.Esegui(Sub(U)
-                          Dim F = Utente.ApriForm3(Replace(Replace(Corpo, "2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", "2|101|250.0000|100.0000|20.000|1.500|CS|"), "PREGEO 10.00-G", "PREGEO 9.10-G"))
+                          Dim F = Utente.ApriForm3(Replace(Replace(Replace(Corpo, "2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", "2|101|250.0000|100.0000|20.000|1.500|CS|"), "PREGEO 10.00-G", "PREGEO 9.10-G"), "RC|", "RC|" & vbCrLf & "7|0|102|103|102|RC|"))
                           F.ToolStripButton21.PerformClick()
                           Dim Report = File.ReadAllText(Utente.Temp("Report.TXT"))
                           Assert.Contains("Riga 8 Altimetrica senza quota!", Report)
                           Assert.Contains("Sostituito 'CS' su Descrizione = 2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", Report)
                           Assert.Contains("2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", F.TextBox1.Text)
                           Assert.Contains(vbCrLf & "9|10|10|20|9999|PREGEO 10.00-G,APAG 2.12|TM|STAZIONE TOTALE|" & vbCrLf, F.TextBox1.Text)
+                          Assert.Contains("7|0|102|103|102|RC| Contorno chiuso!", Report)
+                          Assert.DoesNotContain("7|3|101|102|103|RC| Contorno chiuso!", Report)
+                          F.TextBox1.Text = Split(Corpo, vbCrLf)(0)
+                          F.ToolStripButton21.PerformClick()
+                          Assert.StartsWith("Aggiunta la riga 9 generica al Libretto!", File.ReadAllText(Utente.Temp("Report.TXT")))
                       End Sub)
     End Sub
 
