@@ -557,9 +557,9 @@ Partial Public Class Form3
             MsgBox("Non sono presenti testi nella Clipboard.")
             Exit Sub
         Else
-            ' Unlike the clipboard menu item, this does not call EstraiDatiDaLibretto. Tag lines
-            ' stay in the text and the LibrettoSplit fields keep their old values.
+            ' As the clipboard menu item does, the tag lines are split out of the pasted booklet.
             TextBox1.Text = Clipboard.GetText
+            EstraiDatiDaLibretto()
             TextBox1.SelectionStart = Len(TextBox1.Text)
         End If
     End Sub

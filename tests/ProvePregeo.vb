@@ -61,6 +61,12 @@ Public Class ProvePregeo
                           F.DaClipBoardToolStripMenuItem.PerformClick()
                           Assert.Equal(Corpo, F.TextBox1.Text)
                           Assert.Equal("1234", Pregeo.LibrettoSplit.TecnicoNumeroIscrizione)
+                          ' The toolbar's Incolla da Clipboard, with the tags of another booklet.
+                          Clipboard.SetText(RigheZeroNove & "6|<ISC>5678|" & vbCrLf & "6|<TIT>NERI PAOLO|" & vbCrLf)
+                          F.ToolStripButton20.PerformClick()
+                          Assert.Equal(RigheZeroNove, F.TextBox1.Text)
+                          Assert.Equal("5678", Pregeo.LibrettoSplit.TecnicoNumeroIscrizione)
+                          Assert.Equal({"NERI PAOLO"}, F.ListBox2.Items.Cast(Of String).ToArray())
                       End Sub)
     End Sub
 
