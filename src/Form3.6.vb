@@ -218,7 +218,11 @@ Partial Public Class Form3
             MIAInfo.Arguments = "ELENCO_LIBRETTI"
             MIAInfo.WindowStyle = ProcessWindowStyle.Normal
             MIAInfo.UseShellExecute = True
-            MioProcesso = Process.Start(MIAInfo)
+            Try
+                MioProcesso = Process.Start(MIAInfo)
+            Catch Ex As System.ComponentModel.Win32Exception
+                Exit Sub ' IOPRE non avviato, come quando l'elevazione è rifiutata
+            End Try
             MioProcesso.WaitForExit()
             ElencoLibretti = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\TEMP\ELENCO_LIBRETTI.TXT")
             Appoggio = Split(ElencoLibretti, vbCrLf)
@@ -244,7 +248,11 @@ Partial Public Class Form3
             MIAInfo.Arguments = "ELENCO_POSSESSORI " & MiaData
             MIAInfo.WindowStyle = ProcessWindowStyle.Normal
             MIAInfo.UseShellExecute = True
-            MioProcesso = Process.Start(MIAInfo)
+            Try
+                MioProcesso = Process.Start(MIAInfo)
+            Catch Ex As System.ComponentModel.Win32Exception
+                Exit Sub ' IOPRE non avviato, come quando l'elevazione è rifiutata
+            End Try
             MioProcesso.WaitForExit()
             Dim Owner As String
             Owner = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\temp\titolari.TXT")

@@ -149,7 +149,12 @@ Module Pregeo
         MIAInfo.Arguments = Argomenti
         MIAInfo.WindowStyle = ProcessWindowStyle.Normal
         MIAInfo.UseShellExecute = True
-        Dim MioProcesso As Process = Process.Start(MIAInfo)
+        Dim MioProcesso As Process
+        Try
+            MioProcesso = Process.Start(MIAInfo)
+        Catch Ex As System.ComponentModel.Win32Exception
+            Return Ex.NativeErrorCode ' IOPRE non avviato, come quando l'elevazione è rifiutata
+        End Try
         MioProcesso.WaitForExit()
         Return MioProcesso.ExitCode
     End Function

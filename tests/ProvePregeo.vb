@@ -89,6 +89,14 @@ Public Class ProvePregeo
                           F.DaPregeoToolStripMenuItem1.PerformClick()
                           Assert.Equal({"BIANCHI LUIGI", "VERDI ANNA"}, F.ListBox2.Items.Cast(Of String).ToArray())
                           Assert.Equal({"Libretto 2112345 salvato in Pregeo.", "Fatto!"}, U.Messaggi)
+                          ' IOPRE not started, as when the elevation is refused: the list stays as it was.
+                          File.Move(Application.StartupPath & "/IOPRE.exe", Application.StartupPath & "/IOPRE.VIA")
+                          Try
+                              F.DaPregeoToolStripMenuItem1.PerformClick()
+                          Finally
+                              File.Move(Application.StartupPath & "/IOPRE.VIA", Application.StartupPath & "/IOPRE.exe")
+                          End Try
+                          Assert.Equal({"BIANCHI LUIGI", "VERDI ANNA"}, F.ListBox2.Items.Cast(Of String).ToArray())
                       End Sub)
     End Sub
 
