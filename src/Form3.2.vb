@@ -22,7 +22,7 @@ Partial Public Class Form3
         Q = Split(T(0), "|")
 
 
-        If UBound(Q) < 2 Then Exit Sub
+        If UBound(Q) < 4 Then Exit Sub
         ' Q(3) and Q(4) from row 0 name the archive, and any character invalid in a file name
         ' stops the archiving, so the name cannot point into another folder.
         If Not NomeArchivioValido("DITTE-" & Q(3) & "-" & Q(4) & ".txt") Then Exit Sub
@@ -33,7 +33,7 @@ Partial Public Class Form3
         For I = 0 To U
             If InStr(T(I), "6|DITTA|") > 0 Then
                 'nuova ditta
-                ArchivioDitte = ArchivioDitte & T(I) & vbCrLf
+                If InStr(ArchivioDitte, T(I)) <= 0 Then ArchivioDitte = ArchivioDitte & T(I) & vbCrLf
             End If
         Next
         ' ASCII encoding writes any accented letter as "?".
@@ -58,14 +58,14 @@ Partial Public Class Form3
         Q = Split(T(0), "|")
 
 
-        If UBound(Q) < 2 Then Exit Sub
+        If UBound(Q) < 4 Then Exit Sub
         If Not NomeArchivioValido("PARTICELLE-" & Q(3) & "-" & Q(4) & ".txt") Then Exit Sub
         If Dir(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & Q(3) & "-" & Q(4) & ".txt") <> "" Then ArchivioDitte = My.Computer.FileSystem.ReadAllText(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & Q(3) & "-" & Q(4) & ".txt")
         U = UBound(T) - 1
         For I = 0 To U
             If InStr(T(I), "6|PARTICELLA|") > 0 Then
                 'lista particelle
-                ArchivioDitte = ArchivioDitte & T(I) & vbCrLf
+                If InStr(ArchivioDitte, T(I)) <= 0 Then ArchivioDitte = ArchivioDitte & T(I) & vbCrLf
             End If
         Next
         My.Computer.FileSystem.WriteAllText(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & Q(3) & "-" & Q(4) & ".txt", ArchivioDitte, False, Encoding.ASCII)
