@@ -129,6 +129,17 @@ Friend Class Utente
         End Try
     End Sub
 
+    '''<summary>Runs Azione with the program Nome taken away from beside IxmeTra.exe, then puts it back.</summary>
+    Shared Sub SenzaProgramma(Nome As String, Azione As Action)
+        Dim Programma = Application.StartupPath & "/" & Nome
+        File.Move(Programma, Programma & ".VIA")
+        Try
+            Azione()
+        Finally
+            File.Move(Programma & ".VIA", Programma)
+        End Try
+    End Sub
+
     '''<summary>What the program wrote in provviso.TXT.</summary>
     Shared Function Provviso() As String
         Return File.ReadAllText(Path.GetDirectoryName(Temp("")) & "/../provviso.TXT")

@@ -83,13 +83,7 @@ Public Class ProveForm3
                           Application.DoEvents()
                           Assert.Equal(Corpo, F.TextBox1.Text)
                           Assert.False(F.IsDisposed)
-                          Dim Modulo = Application.StartupPath & "/OK_Monografie.EXE"
-                          File.Move(Modulo, Modulo & ".VIA")
-                          Try
-                              F.MonografieToolStripMenuItem.PerformClick()
-                          Finally
-                              File.Move(Modulo & ".VIA", Modulo)
-                          End Try
+                          Utente.SenzaProgramma("OK_Monografie.EXE", Sub() F.MonografieToolStripMenuItem.PerformClick())
                           F.LancioPregeoToolStripMenuItem.PerformClick()
                           Assert.Equal({"Modulo non installato: OK_Monografie.EXE", "Pregeo non trovato in " & Pregeo.DrivePregeoProg & "\pregeo\"}, U.Messaggi)
                           F.BilateraToolStripMenuItem.PerformClick()

@@ -13,6 +13,16 @@ Public Class ProvePregeo
         File.WriteAllText(Documenti & "/OK_Geo/pregeo/estratti/" & Nome, Testo)
     End Sub
 
+    ''' <summary>Salva - Elabora > Pregeo as a registered user: the test alone sets Logato, and puts it back.</summary>
+    Private Shared Sub SalvaElaboraDaRegistrato(F As Form3)
+        OK_Geo.Logato = 1
+        Try
+            F.ToolStripButton10.PerformClick()
+        Finally
+            OK_Geo.Logato = 0
+        End Try
+    End Sub
+
     Private Shared Function CaricaPDF(U As Utente) As Form3
         Dim F = Utente.ApriForm3(Corpo)
         Estratto("E123.EMP", "0|T2021-123456|D040|0220|" & vbCrLf & "6|DITTA|1|NERI|PAOLO|NRIPLA|" & vbCrLf)
@@ -74,12 +84,7 @@ Public Class ProvePregeo
     Sub J10_J21_J23_SavedInPregeoOwnersAssociatedAndImportedBack()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
-                          OK_Geo.Logato = 1
-                          Try
-                              F.ToolStripButton10.PerformClick()
-                          Finally
-                              OK_Geo.Logato = 0
-                          End Try
+                          SalvaElaboraDaRegistrato(F)
                           Dim Archivio As String = Documenti & "/OK_Geo/pregeo/ARCHIVIO/"
                           Assert.Equal(Corpo, File.ReadAllText(Archivio & "2112345.DAT", Text.Encoding.Default))
                           F.AssociaTitolariToolStripMenuItem.PerformClick()
@@ -90,12 +95,7 @@ Public Class ProvePregeo
                           Assert.Equal({"BIANCHI LUIGI", "VERDI ANNA"}, F.ListBox2.Items.Cast(Of String).ToArray())
                           Assert.Equal({"Libretto 2112345 salvato in Pregeo.", "Fatto!"}, U.Messaggi)
                           ' IOPRE not started, as when the elevation is refused: the list stays as it was.
-                          File.Move(Application.StartupPath & "/IOPRE.exe", Application.StartupPath & "/IOPRE.VIA")
-                          Try
-                              F.DaPregeoToolStripMenuItem1.PerformClick()
-                          Finally
-                              File.Move(Application.StartupPath & "/IOPRE.VIA", Application.StartupPath & "/IOPRE.exe")
-                          End Try
+                          Utente.SenzaProgramma("IOPRE.exe", Sub() F.DaPregeoToolStripMenuItem1.PerformClick())
                           Assert.Equal({"BIANCHI LUIGI", "VERDI ANNA"}, F.ListBox2.Items.Cast(Of String).ToArray())
                       End Sub)
     End Sub
@@ -109,12 +109,7 @@ Public Class ProvePregeo
     Sub J10_RefusesBadProtocolOrExtractName(Protocollo As String, Nome As String, Messaggio As String)
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Replace(Corpo, "|12345|", "|" & Protocollo & "|") & "6|<EMP>" & Nome & "|" & vbCrLf)
-                          OK_Geo.Logato = 1
-                          Try
-                              F.ToolStripButton10.PerformClick()
-                          Finally
-                              OK_Geo.Logato = 0
-                          End Try
+                          SalvaElaboraDaRegistrato(F)
                           Assert.Equal({Messaggio}, U.Messaggi)
                       End Sub)
     End Sub
@@ -124,12 +119,7 @@ Public Class ProvePregeo
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           F.TextBox1.Text = Split(Corpo, vbCrLf)(0)
-                          OK_Geo.Logato = 1
-                          Try
-                              F.ToolStripButton10.PerformClick()
-                          Finally
-                              OK_Geo.Logato = 0
-                          End Try
+                          SalvaElaboraDaRegistrato(F)
                           Assert.Equal({"Libretto 2112345 salvato in Pregeo."}, U.Messaggi)
                       End Sub)
     End Sub
