@@ -42,6 +42,6 @@ Partial Class Form3
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents LancioPregeoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AggiungimiAlDeskToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WwToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IstantaneaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
 End Class

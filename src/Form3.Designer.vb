@@ -56,14 +56,14 @@ Partial Class Form3
         Me.LibrettoDaPDFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DaPDFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DaDATToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DaTAXToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DaTXTToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DaClipBoardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DaPregeoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.SalvaConNomeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.EsportainPregeoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ModificaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RinumeraStazioneToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator()
         Me.ImportaRighe8DaTAFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -98,7 +98,7 @@ Partial Class Form3
         Me.AutotipologieToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LancioPregeoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AggiungimiAlDeskToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.WwToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.IstantaneaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.RightToolStripPanel.SuspendLayout()
@@ -480,7 +480,7 @@ Partial Class Form3
         'MenuStrip1
         '
         Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolStripMenuItem6, Me.UniformaNomePFToolStripMenuItem, Me.UtilitàToolStripMenuItem, Me.WwToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolStripMenuItem6, Me.UniformaNomePFToolStripMenuItem, Me.UtilitàToolStripMenuItem, Me.IstantaneaToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1155, 24)
@@ -489,7 +489,7 @@ Partial Class Form3
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem5, Me.ToolStripSeparator19, Me.LibrettoDaPDFToolStripMenuItem, Me.ToolStripSeparator4, Me.ToolStripMenuItem3, Me.SalvaConNomeToolStripMenuItem, Me.ToolStripSeparator3, Me.EsportainPregeoToolStripMenuItem, Me.LibrettoDATDaDXFToolStripMenuItem, Me.ToolStripSeparator16, Me.ToolStripMenuItem4, Me.ToolStripSeparator18, Me.ChiudiToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem5, Me.ToolStripSeparator19, Me.LibrettoDaPDFToolStripMenuItem, Me.ToolStripSeparator4, Me.ToolStripMenuItem3, Me.SalvaConNomeToolStripMenuItem, Me.ToolStripSeparator3, Me.ModificaToolStripMenuItem, Me.LibrettoDATDaDXFToolStripMenuItem, Me.ToolStripSeparator16, Me.ToolStripMenuItem4, Me.ToolStripSeparator18, Me.ChiudiToolStripMenuItem})
         Me.FileToolStripMenuItem.Image = CType(resources.GetObject("FileToolStripMenuItem.Image"), System.Drawing.Image)
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(53, 20)
@@ -509,7 +509,7 @@ Partial Class Form3
         '
         'LibrettoDaPDFToolStripMenuItem
         '
-        Me.LibrettoDaPDFToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DaPDFToolStripMenuItem, Me.DaDATToolStripMenuItem, Me.DaTAXToolStripMenuItem, Me.DaClipBoardToolStripMenuItem, Me.DaPregeoToolStripMenuItem})
+        Me.LibrettoDaPDFToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DaPDFToolStripMenuItem, Me.DaDATToolStripMenuItem, Me.DaTXTToolStripMenuItem, Me.DaClipBoardToolStripMenuItem, Me.DaPregeoToolStripMenuItem})
         Me.LibrettoDaPDFToolStripMenuItem.Image = CType(resources.GetObject("LibrettoDaPDFToolStripMenuItem.Image"), System.Drawing.Image)
         Me.LibrettoDaPDFToolStripMenuItem.Name = "LibrettoDaPDFToolStripMenuItem"
         Me.LibrettoDaPDFToolStripMenuItem.Size = New System.Drawing.Size(236, 22)
@@ -531,13 +531,13 @@ Partial Class Form3
         Me.DaDATToolStripMenuItem.Text = "Da DAT"
         Me.DaDATToolStripMenuItem.ToolTipText = "Da libretto DAT esportato da Pregeo"
         '
-        'DaTAXToolStripMenuItem
+        'DaTXTToolStripMenuItem
         '
-        Me.DaTAXToolStripMenuItem.Image = CType(resources.GetObject("DaTAXToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.DaTAXToolStripMenuItem.Name = "DaTAXToolStripMenuItem"
-        Me.DaTAXToolStripMenuItem.Size = New System.Drawing.Size(143, 22)
-        Me.DaTAXToolStripMenuItem.Text = "Da TXT"
-        Me.DaTAXToolStripMenuItem.ToolTipText = "Da file di testo contenente Libretto delle Misure"
+        Me.DaTXTToolStripMenuItem.Image = CType(resources.GetObject("DaTXTToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.DaTXTToolStripMenuItem.Name = "DaTXTToolStripMenuItem"
+        Me.DaTXTToolStripMenuItem.Size = New System.Drawing.Size(143, 22)
+        Me.DaTXTToolStripMenuItem.Text = "Da TXT"
+        Me.DaTXTToolStripMenuItem.ToolTipText = "Da file di testo contenente Libretto delle Misure"
         '
         'DaClipBoardToolStripMenuItem
         '
@@ -578,13 +578,13 @@ Partial Class Form3
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(233, 6)
         '
-        'EsportainPregeoToolStripMenuItem
+        'ModificaToolStripMenuItem
         '
-        Me.EsportainPregeoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RinumeraStazioneToolStripMenuItem, Me.ToolStripSeparator9, Me.ImportaRighe8DaTAFToolStripMenuItem, Me.ToolStripSeparator10, Me.RiordinaPuntiStazioneToolStripMenuItem, Me.ToolStripSeparator11, Me.Riga09ToolStripMenuItem, Me.ToolStripSeparator17, Me.InserisciSeparatoreDiBloccoToolStripMenuItem, Me.EliminaSeparatoreDiBlocco6ToolStripMenuItem})
-        Me.EsportainPregeoToolStripMenuItem.Image = CType(resources.GetObject("EsportainPregeoToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.EsportainPregeoToolStripMenuItem.Name = "EsportainPregeoToolStripMenuItem"
-        Me.EsportainPregeoToolStripMenuItem.Size = New System.Drawing.Size(236, 22)
-        Me.EsportainPregeoToolStripMenuItem.Text = "Modifica"
+        Me.ModificaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RinumeraStazioneToolStripMenuItem, Me.ToolStripSeparator9, Me.ImportaRighe8DaTAFToolStripMenuItem, Me.ToolStripSeparator10, Me.RiordinaPuntiStazioneToolStripMenuItem, Me.ToolStripSeparator11, Me.Riga09ToolStripMenuItem, Me.ToolStripSeparator17, Me.InserisciSeparatoreDiBloccoToolStripMenuItem, Me.EliminaSeparatoreDiBlocco6ToolStripMenuItem})
+        Me.ModificaToolStripMenuItem.Image = CType(resources.GetObject("ModificaToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.ModificaToolStripMenuItem.Name = "ModificaToolStripMenuItem"
+        Me.ModificaToolStripMenuItem.Size = New System.Drawing.Size(236, 22)
+        Me.ModificaToolStripMenuItem.Text = "Modifica"
         '
         'RinumeraStazioneToolStripMenuItem
         '
@@ -800,11 +800,11 @@ Partial Class Form3
         Me.AggiungimiAlDeskToolStripMenuItem.Size = New System.Drawing.Size(177, 22)
         Me.AggiungimiAlDeskToolStripMenuItem.Text = "Aggiungimi al Desk"
         '
-        'WwToolStripMenuItem
+        'IstantaneaToolStripMenuItem
         '
-        Me.WwToolStripMenuItem.Image = CType(resources.GetObject("WwToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.WwToolStripMenuItem.Name = "WwToolStripMenuItem"
-        Me.WwToolStripMenuItem.Size = New System.Drawing.Size(28, 20)
+        Me.IstantaneaToolStripMenuItem.Image = CType(resources.GetObject("IstantaneaToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.IstantaneaToolStripMenuItem.Name = "IstantaneaToolStripMenuItem"
+        Me.IstantaneaToolStripMenuItem.Size = New System.Drawing.Size(28, 20)
         '
         'Form3
         '

@@ -126,7 +126,7 @@ Partial Public Class Form3
         LibrettoDaFileDat()
     End Sub
 
-    Private Sub DaTAXToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaTAXToolStripMenuItem.Click
+    Private Sub DaTXTToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaTXTToolStripMenuItem.Click
         LibrettoDaFileTXT()
     End Sub
 

@@ -170,7 +170,7 @@ Partial Public Class Form3
         LancioPregeo()
     End Sub
 
-    Private Sub WwToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WwToolStripMenuItem.Click
+    Private Sub IstantaneaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IstantaneaToolStripMenuItem.Click
         ' Alt+PrintScreen captures the active window; the clipboard is cleared first so the saver
         ' finds only that capture.
         Clipboard.Clear()

@@ -30,9 +30,9 @@ Partial Public Class Form3
     Friend WithEvents PictureBox1 As PictureBox
     Friend WithEvents DaPDFToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DaDATToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents DaTAXToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaTXTToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DaClipBoardToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents EsportainPregeoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModificaToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RinumeraStazioneToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ImportaRighe8DaTAFToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RiordinaPuntiStazioneToolStripMenuItem As ToolStripMenuItem

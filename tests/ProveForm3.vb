@@ -79,7 +79,7 @@ Public Class ProveForm3
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
                           Utente.Attiva(F) : F.TextBox1.Focus()
-                          F.WwToolStripMenuItem.PerformClick()
+                          F.IstantaneaToolStripMenuItem.PerformClick()
                           Application.DoEvents()
                           Assert.Equal(Corpo, F.TextBox1.Text)
                           Assert.False(F.IsDisposed)
