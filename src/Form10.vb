@@ -31,10 +31,10 @@ Partial Public Class Form10
 
     Public Sub CaricaCFG()
         If Dir(CartellaOK_Geo & "\TEMP\ldd.txt") <> "" Then
-            Dim dsa As String = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\TEMP\LDD.TXT")
+            Dim Configurazione As String = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\TEMP\LDD.TXT")
             ' The padding adds five empty fields after the data. Field 0 is the DXF path, and
             ' fields 1 to 16 follow the registry keys "1" to "16".
-            Dim c As Object = Split(dsa & "|||||", "|")
+            Dim c As Object = Split(Configurazione & "|||||", "|")
             Comando = c(0)
             CheckBox1.Checked = c(1)
             CheckBox2.Checked = c(2)
@@ -62,13 +62,13 @@ Partial Public Class Form10
     End Sub
 
     Public Sub ApriDisegnoDXF()
-        Dim tt As New OpenFileDialog
-        tt.Filter = "DXF files (*.DXF)|*.DXF|All files (*.*)|*.*"
-        tt.FilterIndex = 1
-        tt.RestoreDirectory = False
-        If tt.ShowDialog = Windows.Forms.DialogResult.OK Then
+        Dim openFileDialog1 As New OpenFileDialog
+        openFileDialog1.Filter = "DXF files (*.DXF)|*.DXF|All files (*.*)|*.*"
+        openFileDialog1.FilterIndex = 1
+        openFileDialog1.RestoreDirectory = False
+        If openFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The path is upper-cased, so the window title is upper case.
-            Comando = UCase(tt.FileName)
+            Comando = UCase(openFileDialog1.FileName)
             ' CopyFile does not overwrite, so the old working copy must be gone first.
             If Dir(CartellaOK_Geo & "\temp\DXF.DXF") <> "" Then Kill(CartellaOK_Geo & "\temp\DXF.DXF")
             If Dir(CartellaOK_Geo & "\temp\LDD.DXF") <> "" Then Kill(CartellaOK_Geo & "\temp\LDD.DXF")
@@ -271,10 +271,10 @@ Partial Public Class Form10
     End Sub
 
     Public Sub ApriLavoro()
-        Dim tt As New OpenFileDialog
-        tt.Filter = "ZIP files (*.ZIP)|*.ZIP|All files (*.*)|*.*"
-        If tt.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-        Using Zip As ZipArchive = ZipFile.OpenRead(UCase(tt.FileName))
+        Dim openFileDialog1 As New OpenFileDialog
+        openFileDialog1.Filter = "ZIP files (*.ZIP)|*.ZIP|All files (*.*)|*.*"
+        If openFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Using Zip As ZipArchive = ZipFile.OpenRead(UCase(openFileDialog1.FileName))
             For Each Voce As ZipArchiveEntry In Zip.Entries
                 Voce.ExtractToFile(CartellaOK_Geo & "\TEMP\" & Voce.Name, True)
             Next

@@ -15,39 +15,39 @@ Partial Public Class Form3
             .TecnicoTelefono = ""
             .TecnicoNumeroIscrizione = ""
 
-            Dim LibrettoSplit
-            LibrettoSplit = Split(L, vbCrLf) ' CORRISPONDE AL LIBRETTO SENZA RIGA ZERO E RIGA NOVE ?????
+            Dim Righe
+            Righe = Split(L, vbCrLf) ' CORRISPONDE AL LIBRETTO SENZA RIGA ZERO E RIGA NOVE ?????
             ' The last element is the text after the last vbCrLf: empty when the text ends with
             ' vbCrLf, else a last line with no trailing newline, which is read like the others.
-            For K As Long = 0 To UBound(LibrettoSplit)
-                If InStr(LibrettoSplit(K), "6|<TIT>") > 0 Then
-                    .Titolari = .Titolari & LibrettoSplit(K) & vbCrLf
-                ElseIf InStr(LibrettoSplit(K), "6|<EMP>") > 0 Then
+            For K As Long = 0 To UBound(Righe)
+                If InStr(Righe(K), "6|<TIT>") > 0 Then
+                    .Titolari = .Titolari & Righe(K) & vbCrLf
+                ElseIf InStr(Righe(K), "6|<EMP>") > 0 Then
                     ' Mid from 8 skips the 7 characters of the tag. For example "6|<EMP>AB12|"
                     ' gives "AB12" once the pipes are removed. If a tag appears more than once,
                     ' the last line wins, while <TIT> lines add up.
-                    .EstrattoNome = Replace(Mid(LibrettoSplit(K), 8), "|", "")
-                ElseIf InStr(LibrettoSplit(K), "6|<FIS>") > 0 Then
-                    .TecnicoCodiceFiscale = Replace(Mid(LibrettoSplit(K), 8), "|", "")
-                ElseIf InStr(LibrettoSplit(K), "6|<ISC>") > 0 Then
-                    .TecnicoNumeroIscrizione = Replace(Mid(LibrettoSplit(K), 8), "|", "")
-                ElseIf InStr(LibrettoSplit(K), "6|<TEL>") > 0 Then
-                    .TecnicoTelefono = Replace(Mid(LibrettoSplit(K), 8), "|", "")
-                ElseIf InStr(LibrettoSplit(K), "6|<MAI>") > 0 Then
-                    .TecnicoEmail = Replace(Mid(LibrettoSplit(K), 8), "|", "")
+                    .EstrattoNome = Replace(Mid(Righe(K), 8), "|", "")
+                ElseIf InStr(Righe(K), "6|<FIS>") > 0 Then
+                    .TecnicoCodiceFiscale = Replace(Mid(Righe(K), 8), "|", "")
+                ElseIf InStr(Righe(K), "6|<ISC>") > 0 Then
+                    .TecnicoNumeroIscrizione = Replace(Mid(Righe(K), 8), "|", "")
+                ElseIf InStr(Righe(K), "6|<TEL>") > 0 Then
+                    .TecnicoTelefono = Replace(Mid(Righe(K), 8), "|", "")
+                ElseIf InStr(Righe(K), "6|<MAI>") > 0 Then
+                    .TecnicoEmail = Replace(Mid(Righe(K), 8), "|", "")
                 End If
             Next
             .Titolari = Replace(.Titolari, "6|<TIT>", "")
             .Titolari = UCase(Replace(.Titolari, "|", ""))
 
             Dim StringaLibrettoSenzaTags As String = ""
-            For K As Long = 0 To UBound(LibrettoSplit)
-                If Trim(LibrettoSplit(K)) <> "" Then
+            For K As Long = 0 To UBound(Righe)
+                If Trim(Righe(K)) <> "" Then
                     ' Any line containing "6|<" is dropped, and so are blank lines. The text box
                     ' then holds only the book body, and the tag values live only in LibrettoSplit
                     ' until RicomponiLibretto writes them back.
-                    If InStr(LibrettoSplit(K), "6|<") <= 0 Then
-                        StringaLibrettoSenzaTags = StringaLibrettoSenzaTags & LibrettoSplit(K) & vbCrLf
+                    If InStr(Righe(K), "6|<") <= 0 Then
+                        StringaLibrettoSenzaTags = StringaLibrettoSenzaTags & Righe(K) & vbCrLf
                     End If
                 End If
             Next
@@ -199,15 +199,15 @@ Partial Public Class Form3
             L = L & "6|<MAI>" & .TecnicoEmail & "|" & vbCrLf
             L = L & "6|<TEL>" & .TecnicoTelefono & "|" & vbCrLf
 
-            Dim LibrettoSplit As Object = Split(.Titolari, vbCrLf)
+            Dim RigheTitolari As Object = Split(.Titolari, vbCrLf)
             .Titolari = Replace(.Titolari, "6|<TIT>", "")
             ' Every element except the last gets the tag. Titolari built by EstraiDatiDaLibretto
             ' ends with vbCrLf, so the last element is empty and the joined result still ends with
             ' a newline.
-            For K As Long = 0 To UBound(LibrettoSplit) - 1
-                LibrettoSplit(K) = "6|<TIT>" & LibrettoSplit(K) & "|"
+            For K As Long = 0 To UBound(RigheTitolari) - 1
+                RigheTitolari(K) = "6|<TIT>" & RigheTitolari(K) & "|"
             Next
-            .Libretto = L & Join(LibrettoSplit, vbCrLf)
+            .Libretto = L & Join(RigheTitolari, vbCrLf)
 
 
             My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\provviso.TXT", .Libretto, False, New System.Text.UTF8Encoding(False))
@@ -244,16 +244,16 @@ Partial Public Class Form3
 
         My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Temp_Libretto.TXT", L, False, New System.Text.UTF8Encoding(False))
 
-        Dim appName As String  ' DA CODICE ALLEGATO
-        Dim docName As String
+        Dim docName As String  ' DA CODICE ALLEGATO
+        Dim sysFolder As String
 
-        appName = CartellaOK_Geo & "\temp\Temp_Libretto.TXT"
-        docName = Environment.GetFolderPath(Environment.SpecialFolder.System)
+        docName = CartellaOK_Geo & "\temp\Temp_Libretto.TXT"
+        sysFolder = Environment.GetFolderPath(Environment.SpecialFolder.System)
 
         ' Notepad edits the file and WaitForExit blocks the form until Notepad closes. The edited
         ' text then replaces the box without re-splitting, so any tag lines typed in stay in the
         ' body.
-        Dim myProcess As Process = Process.Start(docName & "\NOTEPAD.EXE", appName)
+        Dim myProcess As Process = Process.Start(sysFolder & "\NOTEPAD.EXE", docName)
         myProcess.WaitForExit()
 
         TextBox1.Text = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\temp\Temp_Libretto.TXT")

@@ -205,7 +205,7 @@ Partial Public Class Form3
         Else
             Dim i As Long
             Dim NomeLibrettoDaCercare As String
-            Dim MiaData As String
+            Dim IdLibretto As String
             Dim Appoggio = Split(Mioarg, vbCrLf)
             Dim LibrettoRiga = Split(Appoggio(0), "|")
             ' The first line needs at least three |-separated fields. For the header
@@ -228,24 +228,24 @@ Partial Public Class Form3
             Appoggio = Split(ElencoLibretti, vbCrLf)
             ' -1 is a sentinel that means no match. The String is converted to a number for the
             ' comparison below.
-            MiaData = -1
+            IdLibretto = -1
             For i = 0 To UBound(Appoggio) - 1
                 LibrettoRiga = Split(Appoggio(i), "|")
                 ' List rows build their key from characters 3-4 of field 1, not from character 7
                 ' onward as the book header does. When several rows match, the last one wins.
                 NomeLibrettoDaCercare = Mid(LibrettoRiga(1), 3, 2) & LibrettoRiga(2)
                 If NomeLibrettoDaCercare = LibrettoSplit.NomeLibrettoDat Then
-                    MiaData = LibrettoRiga(5)
+                    IdLibretto = LibrettoRiga(5)
                 End If
             Next i
-            If MiaData < 0 Then
+            If IdLibretto < 0 Then
                 MsgBox("Libretto Inesistente!")
                 Exit Sub
             End If
             MIAInfo = New ProcessStartInfo
             MIAInfo.FileName = Application.StartupPath & "\IOPRE.exe"
             MIAInfo.Verb = "runas"
-            MIAInfo.Arguments = "ELENCO_POSSESSORI " & MiaData
+            MIAInfo.Arguments = "ELENCO_POSSESSORI " & IdLibretto
             MIAInfo.WindowStyle = ProcessWindowStyle.Normal
             MIAInfo.UseShellExecute = True
             Try

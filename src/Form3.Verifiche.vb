@@ -16,7 +16,7 @@ Partial Public Class Form3
         Dim RigaAttuale As String
         Dim ip As Long
         Dim i As Long
-        Dim Protocollo As String
+        Dim Descrizione As String
         Dim j As Integer
         Dim Colore As String
         Dim Comando As String
@@ -148,14 +148,14 @@ Partial Public Class Form3
 
         For ip = 0 To UBound(Libretto) - 1
             RigaDati = Split(Libretto(ip), "|")
-            ' Protocollo here carries the description of the nearest earlier row 2 or 5 that is
+            ' Descrizione here carries the description of the nearest earlier row 2 or 5 that is
             ' not "CS". Line order therefore decides which description replaces "CS".
             Select Case Val(Libretto(ip))
                 Case 2, 5
                     If UCase(RigaDati(UBound(RigaDati) - 1)) <> "CS" Then
-                        Protocollo = RigaDati(UBound(RigaDati) - 1)
+                        Descrizione = RigaDati(UBound(RigaDati) - 1)
                     Else
-                        RigaDati(UBound(RigaDati) - 1) = Protocollo
+                        RigaDati(UBound(RigaDati) - 1) = Descrizione
                         Libretto(ip) = String.Join("|", RigaDati)
                         Report = Report & "Sostituito 'CS' su Descrizione = " & Libretto(ip) & vbCrLf
                     End If
