@@ -94,8 +94,7 @@ Partial Public Class Form3
         T1 = FolderBrowserDialog1.SelectedPath
         If Trim(T1) = "" Then Exit Sub
         ListBox1.Items.Clear()
-        For Each dummyLoopVar_File As String In My.Computer.FileSystem.GetFiles(T1)
-            N = (dummyLoopVar_File)
+        For Each N In My.Computer.FileSystem.GetFiles(T1)
             If InStr(UCase(N), ".EMP") <> 0 Then ListBox1.Items.Add(N)
         Next
         U = ListBox1.Items.Count - 1
@@ -179,8 +178,8 @@ Partial Public Class Form3
             Me.Left = Val(GetSetting("OK_GeoMappa", Nomefile, "LEFT"))
         End If
         ' Height and width default to 500 and are never set below 500.
-        Dim Altezza As Integer = CInt(Val(GetSetting("OK_GeoMappa", Nomefile, "HEIGHT", 500)))
-        Dim Larghezza As Integer = CInt(Val(GetSetting("OK_GeoMappa", Nomefile, "WIDTH", 500)))
+        Dim Altezza As Integer = Val(GetSetting("OK_GeoMappa", Nomefile, "HEIGHT", 500))
+        Dim Larghezza As Integer = Val(GetSetting("OK_GeoMappa", Nomefile, "WIDTH", 500))
         If Altezza < 500 Then Altezza = 500
         If Larghezza < 500 Then Larghezza = 500
         Me.Height = Altezza

@@ -79,7 +79,7 @@ Partial Public Class Form3
         openFileDialog1.FilterIndex = 1
         openFileDialog1.RestoreDirectory = False
 
-        If openFileDialog1.ShowDialog() = DialogResult.OK Then Comando = UCase((openFileDialog1.FileName)) Else Exit Sub
+        If openFileDialog1.ShowDialog() = DialogResult.OK Then Comando = UCase(openFileDialog1.FileName) Else Exit Sub
 
         'OBLIGO A LEGGERE IL PDF CON PUBBLICO PREGEO FINO A FINE FOGLIO (IMPORTARE E CORRETTO)
         Pregeo.PDF_Modulistica = My.Computer.FileSystem.ReadAllText(Comando)
@@ -161,10 +161,10 @@ Partial Public Class Form3
 
         ' Form position and size are saved per executable name, then the book is rebuilt and saved
         ' to provviso.TXT.
-        SaveSetting("OK_GeoMappa", Chiave, "TOP", CStr(Me.Top))
-        SaveSetting("OK_GeoMappa", Chiave, "LEFT", CStr(Me.Left))
-        SaveSetting("OK_GeoMappa", Chiave, "HEIGHT", CStr(Me.Height))
-        SaveSetting("OK_GeoMappa", Chiave, "WIDTH", CStr(Me.Width))
+        SaveSetting("OK_GeoMappa", Chiave, "TOP", Me.Top)
+        SaveSetting("OK_GeoMappa", Chiave, "LEFT", Me.Left)
+        SaveSetting("OK_GeoMappa", Chiave, "HEIGHT", Me.Height)
+        SaveSetting("OK_GeoMappa", Chiave, "WIDTH", Me.Width)
 
         RicomponiLibretto()
 
@@ -334,7 +334,7 @@ Partial Public Class Form3
                             ' Only the text after the last backslash is kept, upper-cased. If no
                             ' file was produced, the name becomes "N". If the user answers No, the
                             ' name stays empty.
-                            L = (ElencoVariabili(UBound(ElencoVariabili)))
+                            L = ElencoVariabili(UBound(ElencoVariabili))
                         Else
                             L = "N" ' vuoto
                         End If
@@ -476,7 +476,7 @@ Partial Public Class Form3
         saveFileDialog1.FilterIndex = 1
         saveFileDialog1.RestoreDirectory = False
 
-        If saveFileDialog1.ShowDialog() = DialogResult.OK Then Comando = UCase((saveFileDialog1.FileName)) Else Exit Sub
+        If saveFileDialog1.ShowDialog() = DialogResult.OK Then Comando = UCase(saveFileDialog1.FileName) Else Exit Sub
 
         ' This writes the rebuilt book with its tag lines, not the bare text box, so
         ' RicomponiLibretto must run before it.

@@ -4,8 +4,7 @@ Partial Public Class Form3
     Public Sub VerificheSuLibretto()
         Dim Report As String = ""
         If TextBox1.Text = "" Then
-            Dim s As String = "0|10122010|1|D040|0220|1|COGNOME NOME|GEOMETRA|PADOVA|" & vbCrLf & "9|2|10|20|9995|PREGEO 10.00-G,APAG 2.12|FM|STAZIONE TOTALE|"
-            TextBox1.Text = s
+            TextBox1.Text = "0|10122010|1|D040|0220|1|COGNOME NOME|GEOMETRA|PADOVA|" & vbCrLf & "9|2|10|20|9995|PREGEO 10.00-G,APAG 2.12|FM|STAZIONE TOTALE|"
             Report = "Libretto Vuoto ! Aggiunto Righe 0/9 generiche!" & vbCrLf & TextBox1.Text & vbCrLf
             Form6.ShowDialog()
             EstraiDatiDaLibretto()
@@ -13,7 +12,6 @@ Partial Public Class Form3
         Dim VF As String = TextBox1.Text
         Dim Libretto() As String = Split(VF, vbNewLine)
         Dim RigaDati() As String
-        Dim RigaAttuale As String
         Dim ip As Long
         Dim i As Long
         Dim Descrizione As String
@@ -69,8 +67,8 @@ Partial Public Class Form3
         Comando = " TM MC FR FM CM SC TR PA RT "
         If Trim(RigaDati(6)) = "" Or InStr(Comando, RigaDati(6)) < 1 Then Report = Report & "Tipologia Libretto Errata in riga 9. " & RigaDati(6) & vbCrLf
         ' The match is exact, including the inner spacing.
-        If InStr(VF, "6|                     ***** Relazione  Tecnica *****                    |") < 1 Then Report = Report & "Manca Relazione Tecnica. " & vbCrLf
-        If InStr(VF, "6|Dati per aggiornare il D.B. Censuario dell'Ufficio Tecnico Erariale|") < 1 Then Report = Report & "Manca Modello Censudario. " & vbCrLf
+        If InStr(VF, Pregeo.IntestazioneRelazione) < 1 Then Report = Report & "Manca Relazione Tecnica. " & vbCrLf
+        If InStr(VF, Pregeo.IntestazioneCensuario) < 1 Then Report = Report & "Manca Modello Censudario. " & vbCrLf
         For ip = 0 To UBound(Libretto) - 1
             If Val(Libretto(ip)) = 8 Then
                 If InStr(Libretto(ip), "9999.0") > 0 Then Report = Report & "Riga 8 Altimetrica senza quota! " & vbCrLf & Libretto(ip) & vbCrLf
