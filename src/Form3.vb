@@ -1,6 +1,3 @@
-Imports System.IO.Compression
-
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
@@ -8,17 +5,7 @@ Partial Public Class Form3
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Friend WithEvents lets any handler in this class bind through a Handles clause on the field
-    ''' name. Renaming or removing a field breaks those clauses at compile time. Assigning a
-    ''' different control to a field moves its Handles-bound handlers off the old control and onto
-    ''' the new one.
-    ''' </summary>
     Friend WithEvents ToolStripContainer1 As ToolStripContainer
-    ''' <summary>
-    ''' Friend scope exposes these controls to every type in the assembly, so other code there can
-    ''' read and change them directly. Their names are therefore not private to this form.
-    ''' </summary>
     Friend WithEvents TextBox1 As TextBox
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
@@ -69,12 +56,6 @@ Partial Public Class Form3
     Friend WithEvents ToolStripButton23 As ToolStripButton
     Friend WithEvents ToolStripButton3 As ToolStripButton
 
-    ''' <summary>
-    ''' Unlike the controls above, this is a plain public field that raises no events, so nothing is
-    ''' notified when it changes. It stays Nothing until some code assigns it. VB's = operator
-    ''' treats Nothing as equal to an empty string, but calling a String method on it while it is
-    ''' Nothing throws.
-    ''' </summary>
     Public NomePF1 As String
 
 End Class
