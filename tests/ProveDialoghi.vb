@@ -11,7 +11,7 @@ Public Class ProveDialoghi
     End Function
 
     <Fact>
-    Sub J11_EditRiga09_ToolbarThenMenuWriteRows0And9AndTheTagsOnce()
+    Sub EditRiga09_ToolbarThenMenuWriteRows0And9AndTheTagsOnce()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           U.Azioni.Enqueue(Riga09("54321", "BNCLGU80B02F205Y"))
@@ -47,7 +47,7 @@ Public Class ProveDialoghi
     End Sub
 
     <Fact>
-    Sub J7_NuovoGivesNewRows0And9ThroughTheDialog()
+    Sub NuovoGivesNewRows0And9ThroughTheDialog()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           U.Azioni.Enqueue(Riga09("777", "RSSMRA70A01G224X"))
@@ -60,7 +60,7 @@ Public Class ProveDialoghi
     End Sub
 
     <Fact>
-    Sub J12_RinumeraStazioneReachesRows3_4_7And8AndKeepsThePF()
+    Sub RinumeraStazioneReachesRows3_4_7And8AndKeepsThePF()
         Utente.Esegui(Sub(U)
                           Dim Libretto = Replace(Corpo, "5|103|", "4|101|100|" & vbCrLf & "5|103|")
                           Dim F = Utente.ApriForm3(Libretto)
@@ -80,7 +80,7 @@ Public Class ProveDialoghi
     End Sub
 
     <Fact>
-    Sub J13_RiordinaSortsNumbersThenNamesAndRenumbersAllButThePF()
+    Sub RiordinaSortsNumbersThenNamesAndRenumbersAllButThePF()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(RigheZeroNove & "1|100|1.500|" & vbCrLf & "2|9|5|" & vbCrLf & "1|200|1.450|" & vbCrLf &
                                                    "2|10|1|" & vbCrLf & "2|PF01/0220/D040|2|" & vbCrLf & "2|1A|3|" & vbCrLf & "2|9|4|" & vbCrLf & "7|3|9|10|1A|RC|" & vbCrLf)
@@ -97,7 +97,7 @@ Public Class ProveDialoghi
     End Sub
 
     <Fact>
-    Sub J14_RowsEightFromTAF_NamesThePFsItLacks_AnEmptyFieldIsAsked()
+    Sub RowsEightFromTAF_NamesThePFsItLacks_AnEmptyFieldIsAsked()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Replace(Corpo, "7|3|101|102|103|RC|", "7|3|101|PF02/0220/D040|103|RC|"))
                           Dim TAF = Utente.Dati("D040.TAF", "D040|22|0|1|474|Spigolo fabbricato|5100.500|6200.250|1|12.340|" & vbCrLf & "D040|23|0|2|10|Palo|1.0|2.0|1|3.0|" & vbCrLf)

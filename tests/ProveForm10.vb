@@ -21,7 +21,7 @@ Public Class ProveForm10
     End Function
 
     <Fact>
-    Sub J33_OpeningRestoresTheOptionsThenTheLastJob()
+    Sub OpeningRestoresTheOptionsThenTheLastJob()
         Utente.Esegui(Sub(U)
                           Utente.ApriForm3(Corpo)
                           File.Delete(Utente.Temp("ldd.txt"))
@@ -46,7 +46,7 @@ Public Class ProveForm10
     End Sub
 
     <Fact>
-    Sub J34_ADrawingFillsTheListsAndAPointWithNoTextGetsANumber()
+    Sub ADrawingFillsTheListsAndAPointWithNoTextGetsANumber()
         Utente.Esegui(Sub(U)
                           Utente.ApriForm3(Corpo)
                           Dim F10 = ApriDisegno(U)
@@ -59,7 +59,7 @@ Public Class ProveForm10
     End Sub
 
     <Fact>
-    Sub J35_NoDrawingOpen_SalvaRicaricaAndRiapriSaySo()
+    Sub NoDrawingOpen_SalvaRicaricaAndRiapriSaySo()
         Utente.Esegui(Sub(U)
                           Utente.ApriForm3(Corpo)
                           File.Delete(Utente.Temp("DXF.DXF"))
@@ -76,7 +76,7 @@ Public Class ProveForm10
     End Sub
 
     <Fact>
-    Sub J35_JobSavedAndReopenedThenTheBookletReachesTheMainWindow()
+    Sub JobSavedAndReopenedThenTheBookletReachesTheMainWindow()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           Dim F10 = ApriDisegno(U)

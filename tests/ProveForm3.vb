@@ -2,7 +2,7 @@
 Public Class ProveForm3
 
     <Fact>
-    Sub J1_AvvioSplitsTagsAndOwnersOutOfTheBooklet()
+    Sub AvvioSplitsTagsAndOwnersOutOfTheBooklet()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           Assert.Equal(Corpo, F.TextBox1.Text)
@@ -19,7 +19,7 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J1_AvvioWithABookletWhosePathHasSpacesStaysOpen()
+    Sub AvvioWithABookletWhosePathHasSpacesStaysOpen()
         Dim Libretto = Utente.Dati("UN LIBRETTO.DAT", Corpo)
         Using Programma = Process.Start(New ProcessStartInfo("mono", Application.StartupPath & "/IxmeTra.exe """ & Libretto & """") With {.UseShellExecute = False})
             Dim Finito = Programma.WaitForExit(8000)
@@ -29,7 +29,7 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J2_ChiusuraWritesTheBookletWithItsTagsAndATypedRowBack()
+    Sub ChiusuraWritesTheBookletWithItsTagsAndATypedRowBack()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           ' Typed at the end of the box: Enter goes through the box's own key handling.
@@ -46,7 +46,7 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J8_J20_BookletAndOwnersEditedInNotepadComeBack()
+    Sub BookletAndOwnersEditedInNotepadComeBack()
         Utente.Esegui(Sub(U)
                           Utente.ConEditore("s/SPIGOLO/VERTICE/;s/VERDI/GIALLI/", Sub()
                                                                                        Dim F = Utente.ApriForm3(Corpo & Etichette)
@@ -63,7 +63,7 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J16_MostraSchemaWritesTheStationsAndTheirFirstPoints()
+    Sub MostraSchemaWritesTheStationsAndTheirFirstPoints()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
                           F.ToolStripButton28.PerformClick()
@@ -75,7 +75,7 @@ Public Class ProveForm3
     End Sub
 
     <Fact>
-    Sub J25_J26_J27_J29_J32_TheSuitesProgramsStartOrAreMissing()
+    Sub TheSuitesProgramsStartOrAreMissing()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
                           Utente.Attiva(F) : F.TextBox1.Focus()
@@ -98,7 +98,7 @@ End Class
 Public Class ProveRegistrazione
 
     <Fact>
-    Sub J9_J10_MenuAndPregeoRefusedWhileNotRegistered_ToolbarSaves()
+    Sub MenuAndPregeoRefusedWhileNotRegistered_ToolbarSaves()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           File.Delete(Utente.Temp("IMPORTA_LIBRETTO.TXT"))

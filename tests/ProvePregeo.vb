@@ -32,7 +32,7 @@ Public Class ProvePregeo
     End Function
 
     <Fact>
-    Sub J3_LibrettoDaPDF()
+    Sub LibrettoDaPDF()
         Utente.Esegui(Sub(U)
                           Dim F = CaricaPDF(U)
                           Assert.Equal(RigheZeroNove & "1|100|1.500|" & vbCrLf & "2|101|50.0000|100.0000|25.000|1.500|SPIGOLO|" & vbCrLf & "6|DITTA|1|BIANCHI|LUIGI|BNCLGU|" & vbCrLf, F.TextBox1.Text)
@@ -43,7 +43,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J4_LibrettoDaDAT()
+    Sub LibrettoDaDAT()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(RigheZeroNove)
                           U.Azioni.Enqueue(Utente.ScegliFile(Utente.Dati("LIBRETTO.DAT", Corpo & Etichette)))
@@ -54,7 +54,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J5_LibrettoDaTXTWithTags()
+    Sub LibrettoDaTXTWithTags()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
                           U.Azioni.Enqueue(Utente.ScegliFile(Utente.Dati("LIBRETTO.TXT", Replace(Modulo, vbLf, vbCrLf))))
@@ -64,7 +64,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J6_DaClipBoardSplitsTagsOut()
+    Sub DaClipBoardSplitsTagsOut()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(RigheZeroNove)
                           Clipboard.SetText(Corpo & Etichette)
@@ -81,7 +81,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J10_J21_J23_SavedInPregeoOwnersAssociatedAndImportedBack()
+    Sub SavedInPregeoOwnersAssociatedAndImportedBack()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           SalvaElaboraDaRegistrato(F)
@@ -106,7 +106,7 @@ Public Class ProvePregeo
     <InlineData("123456789", "E.EMP", "Protocollo max lunghezza 8 caratteri!")>
     <InlineData("12345", "ESTRATTO_CON_UN_NOME_DI_34_CARATTE", "Lunghezza nome estratto superiore a 29 caratteri!" & vbCrLf & "ESTRATTO_CON_UN_NOME_DI_34_CARATTE")>
     <InlineData("12345", "NOME CON SPAZI", "Sono presenti spazi nel nome dell'estratto!" & vbCrLf & "NOME CON SPAZI")>
-    Sub J10_RefusesBadProtocolOrExtractName(Protocollo As String, Nome As String, Messaggio As String)
+    Sub RefusesBadProtocolOrExtractName(Protocollo As String, Nome As String, Messaggio As String)
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Replace(Corpo, "|12345|", "|" & Protocollo & "|") & "6|<EMP>" & Nome & "|" & vbCrLf)
                           SalvaElaboraDaRegistrato(F)
@@ -115,7 +115,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J10_ARowZeroTypedWithoutEnterIsSavedInPregeo()
+    Sub ARowZeroTypedWithoutEnterIsSavedInPregeo()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
                           F.TextBox1.Text = Split(Corpo, vbCrLf)(0)
@@ -125,7 +125,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J15_SeparatorsInsertedThenRemoved()
+    Sub SeparatorsInsertedThenRemoved()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Corpo)
                           F.InserisciSeparatoreDiBloccoToolStripMenuItem.PerformClick()
@@ -139,7 +139,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J17_VerificheWritesTheReportAndCorrectsTheBooklet()
+    Sub VerificheWritesTheReportAndCorrectsTheBooklet()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Replace(Replace(Replace(Corpo, "2|101|250.0000|100.0000|20.000|1.500|SPIGOLO|", "2|101|250.0000|100.0000|20.000|1.500|CS|"), "PREGEO 10.00-G", "PREGEO 9.10-G"), "RC|", "RC|" & vbCrLf & "7|0|102|103|102|RC|"))
                           F.ToolStripButton21.PerformClick()
@@ -157,7 +157,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J18_RelazioneTecnicaEditedInItsDialogAndPutBack()
+    Sub RelazioneTecnicaEditedInItsDialogAndPutBack()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Replace(Corpo, "totale.|", "totale, più punti.|"))
                           U.Azioni.Enqueue(Sub(D)
@@ -173,7 +173,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J19_UniformaNomePF()
+    Sub UniformaNomePF()
         Utente.Esegui(Sub(U)
                           Dim F = Utente.ApriForm3(Replace(Corpo, "7|3|101|102|103|RC|", "7|3|101|PF02|103|RC|"))
                           F.TextBox1.Text = Replace(F.TextBox1.Text, "2|PF01/0220/D040|", "2|PF01|")
@@ -184,7 +184,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J22_OwnersFromTheAssociatedExtract()
+    Sub OwnersFromTheAssociatedExtract()
         Utente.Esegui(Sub(U)
                           Estratto("ESTRATTO1.EMP", "0|X|" & vbCrLf & "6|DITTA|1|NERI|PAOLO|NRIPLA|" & vbCrLf)
                           Dim F = Utente.ApriForm3(Corpo & Etichette)
@@ -194,7 +194,7 @@ Public Class ProvePregeo
     End Sub
 
     <Fact>
-    Sub J24_ArchiviaDitteAfterAPDF()
+    Sub ArchiviaDitteAfterAPDF()
         Utente.Esegui(Sub(U)
                           Dim F = CaricaPDF(U)
                           F.ToolStripMenuItem2.PerformClick()
