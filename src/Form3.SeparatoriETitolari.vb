@@ -65,7 +65,6 @@ Partial Public Class Form3
             End If
         Next i
         TextBox1.Text = Join(RigheLib, vbCrLf)
-        ' Moves the caret to the end of the text.
         TextBox1.SelectionStart = Len(TextBox1.Text)
     End Sub
     Private Sub ToolStripButton22_Click(sender As Object, e As EventArgs) Handles ToolStripButton22.Click

@@ -66,7 +66,6 @@ Partial Public Class Form3
         If Trim(RigaDati(7)) = "" Then Report = Report & "Strumentazione assente in riga 9. " & vbCrLf
         Comando = " TM MC FR FM CM SC TR PA RT "
         If Trim(RigaDati(6)) = "" Or InStr(Comando, RigaDati(6)) < 1 Then Report = Report & "Tipologia Libretto Errata in riga 9. " & RigaDati(6) & vbCrLf
-        ' The match is exact, including the inner spacing.
         If InStr(VF, Pregeo.IntestazioneRelazione) < 1 Then Report = Report & "Manca Relazione Tecnica. " & vbCrLf
         If InStr(VF, Pregeo.IntestazioneCensuario) < 1 Then Report = Report & "Manca Modello Censudario. " & vbCrLf
         For ip = 0 To UBound(Libretto) - 1
